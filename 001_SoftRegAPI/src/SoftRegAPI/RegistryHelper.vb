@@ -1,0 +1,64 @@
+Imports Microsoft.Win32
+
+Namespace SoftRegAPI
+Public Class RegistryHelper
+
+    Public Shared Function GetValue(ByVal appName As String, ByVal key As String, ByVal defaultValue As String) As String
+        Dim retValue As String = ""
+        Try
+            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
+            Dim appKey As RegistryKey = LocalMachineKey.OpenSubKey("SOFTWARE\" & appName)
+            If appKey IsNot Nothing Then
+                retValue = appKey.GetValue(key, defaultValue)
+            End If
+        Catch ex As Exception
+
+        End Try
+        Return retValue
+    End Function
+
+    Public Shared Function SetValue(ByVal appName As String, ByVal key As String, ByVal v As String) As Boolean
+        Dim success As Boolean = False
+        Try
+            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
+            Dim appKey As RegistryKey = LocalMachineKey.CreateSubKey("SOFTWARE\" & appName)
+            If appKey IsNot Nothing Then
+                appKey.SetValue(key, v)
+                success = True
+            End If
+        Catch ex As Exception
+
+        End Try
+        Return success
+    End Function
+
+    Public Shared Function GetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal defaultValue As String) As String
+        Dim retValue As String = ""
+        Try
+            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
+            Dim appKey As RegistryKey = LocalMachineKey.OpenSubKey("SOFTWARE\" & seg0 & "\\" & seg1)
+            If appKey IsNot Nothing Then
+                retValue = appKey.GetValue(key, defaultValue)
+            End If
+        Catch ex As Exception
+
+        End Try
+        Return retValue
+    End Function
+
+    Public Shared Function SetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal v As String) As Boolean
+        Dim success As Boolean = False
+        Try
+            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
+            Dim appKey As RegistryKey = LocalMachineKey.CreateSubKey("SOFTWARE\" & seg0 & "\\" & seg1)
+            If appKey IsNot Nothing Then
+                appKey.SetValue(key, v)
+                success = True
+            End If
+        Catch ex As Exception
+
+        End Try
+        Return success
+    End Function
+End Class
+End Namespace
