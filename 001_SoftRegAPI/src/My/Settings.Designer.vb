@@ -42,6 +42,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.softreg.example/")> _
+        Public ReadOnly Property SoftRegServerURL() As String
+            Get
+                Return CType(Me("SoftRegServerURL"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://appreg.example/")> _
+        Public ReadOnly Property AppRegWebServerURL() As String
+            Get
+                Return CType(Me("AppRegWebServerURL"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

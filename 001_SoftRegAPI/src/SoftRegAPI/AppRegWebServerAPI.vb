@@ -7,7 +7,7 @@ Namespace SoftRegAPI
 Public Class AppRegWebServerAPI
     Dim TheAppRegWebServerURL As String
     Sub New()
-        TheAppRegWebServerURL = "https://appreg.example/"
+        TheAppRegWebServerURL = My.Settings.AppRegWebServerURL
     End Sub
     Function DoLogin(ByVal userName_Phone As String, ByVal enpwd As String) As String
         Dim postStr As String = "action=dologin&userName_Phone=" & HttpUtility.UrlEncode(userName_Phone, System.Text.Encoding.UTF8) & "&enpwd=" & HttpUtility.UrlEncode(enpwd, System.Text.Encoding.UTF8)

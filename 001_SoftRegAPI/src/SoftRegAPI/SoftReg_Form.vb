@@ -113,7 +113,7 @@ Public Class SoftReg_Form
         bUnRegOk = pSoftRegUility.UnReg(retMsg)
         If bUnRegOk = True Then
             Me.p_MachineReg.Visible = False
-            SoftRegHelper.g_isReg = True
+            SoftRegHelper.g_isReg = False
 
             MsgBox("反注册成功，软件可继续使用", MsgBoxStyle.OkOnly, SoftRegHelper.m_AppName)
             RefreshRegPanel()
