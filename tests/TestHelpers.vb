@@ -17,6 +17,7 @@ Public Module StandIn
                 m_Server.Start()
                 PointSettings(GetType(SoftRegAPI.SoftRegHelper), "SoftRegServerURL", "http://127.0.0.1:8765/softreg")
                 PointSettings(GetType(SoftRegAPI.SoftRegHelper), "AppRegWebServerURL", "http://127.0.0.1:8765/appreg")
+                PointSettings(GetType(FormulaGuide.ThisAddIn), "TipServiceUrl", "http://127.0.0.1:8765/tip")
             End If
             Return m_Server
         End Get
@@ -64,6 +65,30 @@ Public Class MsgBoxAnswer
         m_Timer.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' One Excel stand-in with FormulaGuide loaded by the VSTO stand-in, as Excel loads it.
+''' </summary>
+Public Module AddInHost
+    Private m_App As Excel.Application
+
+    Public ReadOnly Property App As Excel.Application
+        Get
+            If m_App Is Nothing Then
+                StandIn.Server.ToString()
+                m_App = New Excel.Application()
+                m_App.Workbooks.Add()
+                Microsoft.Office.Tools.AddInLoader.Load("FormulaGuide.ThisAddIn", m_App)
+            End If
+            Return m_App
+        End Get
+    End Property
+
+    ''' <summary>A new workbook's first sheet, active.</summary>
+    Public Function NewSheet() As Excel.Worksheet
+        Return App.Workbooks.Add().Worksheets(1)
+    End Function
+End Module
 
 Public Module FormFinder
     ''' <summary>A designer's Friend control, found by its Name.</summary>

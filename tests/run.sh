@@ -5,7 +5,7 @@ cd "$(dirname "$0")/.."
 dotnet build Security.sln
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 set +e
-xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll | tee /tmp/xunit-summary.txt
+xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/Tests.dll -noshadow | tee /tmp/xunit-summary.txt
 status=${PIPESTATUS[0]}
 set -e
 # The plain closing line: "N passed, N failed".

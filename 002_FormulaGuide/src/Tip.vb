@@ -133,7 +133,7 @@ Public Class Tip
     ''' </summary>
     Private Shared Function GetHelpUrl_ByControlID(id As String) As String
         On Error Resume Next
-        Dim m_Url As String = "http://www.velnomex.com/WebService/tip.aspx?id=" + id
+        Dim m_Url As String = My.Settings.TipServiceUrl + "?id=" + id
         Dim wdcp As System.Net.HttpWebRequest
         wdcp = System.Net.WebRequest.Create(m_Url)
 
@@ -156,7 +156,7 @@ Public Class Tip
     ''' </summary>
     Public Shared Function GetHelpUrl_ByFormName(formName As String) As String
         On Error Resume Next
-        Dim m_Url As String = "http://www.velnomex.com/WebService/tip.aspx?formname=" + formName
+        Dim m_Url As String = My.Settings.TipServiceUrl + "?formname=" + formName
         Dim m_result As String = ""
         Dim wdcp As System.Net.HttpWebRequest
         wdcp = System.Net.WebRequest.Create(m_Url)

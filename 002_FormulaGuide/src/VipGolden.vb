@@ -2,7 +2,7 @@ Imports System.Text
 Imports System.Net
 Imports System.Web
 Imports System.IO
-Imports NewMem
+Imports SoftRegAPI
 
 Namespace FormulaGuide
 Public Class VipGolden

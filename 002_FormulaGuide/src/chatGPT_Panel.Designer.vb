@@ -30,8 +30,8 @@ Partial Class chatGPT_Panel
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripProgressBar1 = New System.Windows.Forms.ToolStripProgressBar()
-        Me.UserGoldPanel1 = New NewMem.UserGoldPanel()
-        Me.UserLoginPanel1 = New NewMem.UserLoginPanel()
+        Me.UserGoldPanel1 = New SoftRegAPI.UserGoldPanel()
+        Me.UserLoginPanel1 = New SoftRegAPI.UserLoginPanel()
         Me.btnOperate = New System.Windows.Forms.Button()
         Me.rdoGenerateFormula = New System.Windows.Forms.RadioButton()
         Me.rdoAnalyticFormula = New System.Windows.Forms.RadioButton()
@@ -315,8 +315,8 @@ Partial Class chatGPT_Panel
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
-    Friend WithEvents UserGoldPanel1 As NewMem.UserGoldPanel
-    Friend WithEvents UserLoginPanel1 As NewMem.UserLoginPanel
+    Friend WithEvents UserGoldPanel1 As SoftRegAPI.UserGoldPanel
+    Friend WithEvents UserLoginPanel1 As SoftRegAPI.UserLoginPanel
     Friend WithEvents btnAsk As System.Windows.Forms.Button
     Friend WithEvents btnOperate As System.Windows.Forms.Button
     Friend WithEvents rdoGenerateFormula As System.Windows.Forms.RadioButton

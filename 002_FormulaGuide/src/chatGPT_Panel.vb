@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Microsoft.Office.Interop.Excel
 Imports Microsoft.Office.Tools
-Imports NewMem
+Imports SoftRegAPI
 Imports Microsoft.Vbe.Interop
 Imports System.Xml.Linq
 Imports System.Security.Cryptography
@@ -123,7 +123,7 @@ Partial Public Class chatGPT_Panel
         End If
     End Sub
 
-    Private Function PutQuestionsToGPTThread() As String
+    Private Sub PutQuestionsToGPTThread()
         On Error Resume Next
         PR("PutQuestionsToGPTThread Tid:" & Thread.CurrentThread.ManagedThreadId)
 
@@ -141,8 +141,7 @@ Partial Public Class chatGPT_Panel
         btnAsk.Enabled = True
         btnOperate.Enabled = True
 
-        Return response
-    End Function
+    End Sub
     Private Function PutQuestionsToGPT(input As String) As String
         Dim apiUrl As String = "http://203.0.113.10:80/api/Chat"
 
@@ -342,6 +341,13 @@ Partial Public Class chatGPT_Panel
 
         lblTip.Visible = True
         ckbSelectDataFromRange.Visible = False
+    End Sub
+
+    ' Wired in New. refreshInput writes this mode's question (with the selection's data when
+    ' ckbSelectDataFromRange is checked) and shows its controls.
+    Private Sub rdoDataAnalysis_Click(sender As System.Object, e As System.EventArgs)
+        RichTextBox2.Text = ""
+        refreshInput()
     End Sub
 
     ''' <summary>
