@@ -11,7 +11,7 @@ Public Class SoftRegTests
     <Fact>
     Public Sub SoftRegForm_ShowsTrialState()
         NewApp()
-        Using f As New SoftReg_Form("http://127.0.0.1:8765/help", "http://127.0.0.1:8765/help", "价格")
+        Using f As New SoftReg_Form("http://127.0.0.1:8766/help", "http://127.0.0.1:8766/help", "价格")
             f.Show()
             Assert.Equal("试用期剩余 30 天", Ctl(Of Label)(f, "lbl_regStat").Text)
             Assert.True(Ctl(Of Panel)(f, "p_MachineReg").Visible)

@@ -4,7 +4,7 @@ Imports WebStandIn
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The web stand-in on 127.0.0.1:8765, started once for all tests, with the settings of both parts
+''' The web stand-in on 127.0.0.1:8766, started once for all tests, with the settings of both parts
 ''' pointed at it.
 ''' </summary>
 Public Module StandIn
@@ -13,11 +13,11 @@ Public Module StandIn
     Public ReadOnly Property Server As StandInServer
         Get
             If m_Server Is Nothing Then
-                m_Server = New StandInServer(8765)
+                m_Server = New StandInServer(8766)
                 m_Server.Start()
-                PointSettings(GetType(SoftRegAPI.SoftRegHelper), "SoftRegServerURL", "http://127.0.0.1:8765/softreg")
-                PointSettings(GetType(SoftRegAPI.SoftRegHelper), "AppRegWebServerURL", "http://127.0.0.1:8765/appreg")
-                PointSettings(GetType(FormulaGuide.ThisAddIn), "TipServiceUrl", "http://127.0.0.1:8765/tip")
+                PointSettings(GetType(SoftRegAPI.SoftRegHelper), "SoftRegServerURL", "http://127.0.0.1:8766/softreg")
+                PointSettings(GetType(SoftRegAPI.SoftRegHelper), "AppRegWebServerURL", "http://127.0.0.1:8766/appreg")
+                PointSettings(GetType(FormulaGuide.ThisAddIn), "TipServiceUrl", "http://127.0.0.1:8766/tip")
             End If
             Return m_Server
         End Get
@@ -31,7 +31,7 @@ Public Module StandIn
 
     Public Sub SetGold(ByVal userName As String, ByVal gold As String)
         Using wc As New Net.WebClient()
-            wc.UploadValues("http://127.0.0.1:8765/setgold", New Specialized.NameValueCollection From {{"userName", userName}, {"gold", gold}})
+            wc.UploadValues("http://127.0.0.1:8766/setgold", New Specialized.NameValueCollection From {{"userName", userName}, {"gold", gold}})
         End Using
     End Sub
 End Module

@@ -1,5 +1,6 @@
 Imports System.Text.RegularExpressions
 Imports Newtonsoft.Json
+Imports Microsoft.Office.Interop.Excel
 
 Namespace FormulaGuide
 ''' <summary>
@@ -38,6 +39,15 @@ Module Comm
             s &= m.Value
         Next
         Return s
+    End Function
+
+    ''' <summary>
+    ''' The '[Book]Sheet'! prefix that rng's address needs in a formula in tar, empty when both are
+    ''' on one sheet; both names are compared because two workbooks can share a sheet name.
+    ''' </summary>
+    Public Function SheetPrefix(ByVal rng As Range, ByVal tar As Range) As String
+        If rng.Worksheet.Name = tar.Worksheet.Name And rng.Worksheet.Parent.name = tar.Worksheet.Parent.name Then Return ""
+        Return "'[" & rng.Worksheet.Parent.name & "]" & rng.Worksheet.Name & "'!"
     End Function
 End Module
 End Namespace

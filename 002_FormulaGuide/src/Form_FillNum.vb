@@ -48,7 +48,7 @@ Public Class Form_FillNum
         ' everything above it, plus one. Example: for A2:A4, A2 gets =max($A$1:A1)+1 and A4 gets
         ' =max($A$1:A3)+1.
         rng.Formula = "=max(" & cel.address & ":" & cel.address.Replace("$", "") & ")+1"
-        Backup_Sheet.Backup_DoOK("合并单元格求个数")
+        Backup_Sheet.Backup_DoOK("填充序号")
 
         rng.Select()
         Comm.MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")

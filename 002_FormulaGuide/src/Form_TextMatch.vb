@@ -16,7 +16,7 @@ Public Class Form_TextMatch
     If r3 Is Nothing Then MSGTT("请先选择一个查找目标", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
     If r2 Is Nothing Then MSGTT("还未选择：查找区域", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
     If rC Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
-    If r3.Cells(1, 1).Address = rC.Cells(1, 1).Address And r2.Cells(1, 1).Address = rC.Cells(1, 1).Address Then MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+    If r3.Cells(1, 1).Address = rC.Cells(1, 1).Address Or r2.Cells(1, 1).Address = rC.Cells(1, 1).Address Then MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
     ' Only the top-left cell of the target and output is used.
     r3 = r3.Cells(1, 1)

@@ -1,7 +1,7 @@
 Namespace FormulaGuide
 ''' <summary>
 ''' A box for a value that goes into a formula. GetExp puts typed text in quotes and leaves numbers
-''' as they are; with myIsExp the text is taken as a formula expression, e.g. A1*2.
+''' as they are; with myIsExp, text typed after "=" is taken as a formula expression.
 ''' </summary>
 Public Class TextBox_Formula
     Inherits TextBox
@@ -18,11 +18,13 @@ Public Class TextBox_Formula
     End Property
 
     ''' <summary>
-    ''' Empty text gives "". isX takes the text as an expression as myIsExp does.
+    ''' Empty text gives "". With myIsExp (or isX) text typed after "=" is an expression and goes
+    ''' in as it is, e.g. "=A1*2" gives A1*2; other text is quoted.
     ''' </summary>
     Public Function GetExp(Optional ByVal isX As Boolean = False) As String
         Dim s As String = Text
-        If s = "" OrElse myIsExp OrElse isX OrElse IsNumeric(s) Then Return s
+        If s = "" OrElse IsNumeric(s) Then Return s
+        If (myIsExp OrElse isX) AndAlso s.StartsWith("=") Then Return s.Substring(1)
         Return """" & s.Replace("""", """""") & """"
     End Function
 

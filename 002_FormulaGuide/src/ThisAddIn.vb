@@ -9,7 +9,12 @@ Public Class ThisAddIn
         GLB.AppPath = Path.GetDirectoryName(GetType(ThisAddIn).Assembly.Location)
         Backup_Sheet.Backup_Init()
         SoftRegHelper.InitSoftReg("FormulaGuide", GetType(ThisAddIn).Assembly.GetName().Version.ToString())
+        InitCom_Fun()
     End Sub
+
+    Protected Overrides Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
+        Return New Ribbon()
+    End Function
 
     ''' <summary>
     ''' The undo workbook's macro reaches the add-in through this object (COMAddIns).

@@ -1,0 +1,48 @@
+Imports Microsoft.Office.Interop.Excel
+
+Namespace FormulaGuide
+Public Class CountGrade_Form
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rng1 As Range = Textbox_rng1.GetRange()
+        Dim rng3 As Range = Textbox_rng3.GetRange()
+        If rng1 Is Nothing Then MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+
+        ' Only the top-left cells are compared and used.
+        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        rng1 = rng1.Cells(1, 1)
+        rng3 = rng3.Cells(1, 1)
+
+        ' LOOKUP takes the last lower bound not above the score, e.g. with 60,70,80,90 a score of
+        ' 75 gives 中 and anything below 60 gives 不及格; so the bounds must rise.
+        If Not (0 < TextBox_Num1.GetNum() And TextBox_Num1.GetNum() < TextBox_Num2.GetNum() And TextBox_Num2.GetNum() < TextBox_Num3.GetNum() And TextBox_Num3.GetNum() < TextBox_Num4.GetNum()) Then
+            MSGTT("分数线必须从及格到优依次增大", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        Dim bounds As String = "{0," & TextBox_Num1.GetNum() & "," & TextBox_Num2.GetNum() & "," & TextBox_Num3.GetNum() & "," & TextBox_Num4.GetNum() & "}"
+
+        Backup_Sheet.Backup_RngValue(rng3)
+        rng3.Formula = "=LOOKUP(" & rng1.Address.Replace("$", "") & "," & bounds & ",{""不及格"",""及格"",""中"",""良"",""优""})"
+        Backup_Sheet.Backup_DoOK("成绩分等级")
+
+        rng3.Select()
+        MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")
+    End Sub
+
+    Private Sub Form_Logic102_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Textbox_rng1.Init(GLB.xlApp.ActiveCell)
+    End Sub
+
+    Private Sub Form_Logic102_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Button1.Focus()
+    End Sub
+End Class
+End Namespace

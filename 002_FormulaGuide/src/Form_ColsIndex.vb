@@ -1,0 +1,47 @@
+Imports Microsoft.Office.Interop.Excel
+
+Namespace FormulaGuide
+Public Class Form_ColsIndex
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rng1 As Range = Textbox_rng1.GetRange()
+        Dim rng3 As Range = Textbox_rng3.GetRange()
+        If rng1 Is Nothing Then MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+
+        ' Only the top-left cells are compared and used.
+        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        rng1 = rng1.Cells(1, 1)
+        rng3 = rng3.Cells(1, 1)
+        Dim a As String = rng1.Address.Replace("$", "")
+
+        Backup_Sheet.Backup_RngValue(rng3)
+        If RadioButton1.Checked Then
+            ' ADDRESS(1,n,4) is the relative address in row 1, e.g. "AB1"; dropping the "1" leaves
+            ' the column letters.
+            rng3.Formula = "=SUBSTITUTE(ADDRESS(1," & a & ",4),""1"","""")"
+        Else
+            rng3.Formula = "=COLUMN(INDIRECT(" & a & "&""1""))"
+        End If
+        Backup_Sheet.Backup_DoOK("列号与列标互转")
+
+        rng3.Select()
+        MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")
+    End Sub
+
+    Private Sub Form_Logic102_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Textbox_rng1.Init(GLB.xlApp.ActiveCell)
+    End Sub
+
+    Private Sub Form_Logic102_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Button1.Focus()
+    End Sub
+End Class
+End Namespace

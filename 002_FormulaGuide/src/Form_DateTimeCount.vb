@@ -1,0 +1,45 @@
+Imports Microsoft.Office.Interop.Excel
+
+Namespace FormulaGuide
+Public Class Form_DateTimeCount
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rng1 As Range = Textbox_rng1.GetRange()
+        Dim rng2 As Range = Textbox_rng2.GetRange()
+        Dim rng3 As Range = Textbox_rng3.GetRange()
+        If rng1 Is Nothing Then MSGTT("还未选择：开始日期", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng2 Is Nothing Then MSGTT("还未选择：结束日期", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        ' The target must differ from both sources; only top-left cells are compared.
+        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Or rng2.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        rng1 = rng1.Cells(1, 1)
+        rng2 = rng2.Cells(1, 1)
+        rng3 = rng3.Cells(1, 1)
+
+        ' The list order 天 月 年 matches DATEDIF's units d, m, y.
+        Dim unit As String = {"d", "m", "y"}(ComboBox1.SelectedIndex)
+        Backup_Sheet.Backup_RngValue(rng3)
+        rng3.Formula = "=DATEDIF(" & rng1.Address.Replace("$", "") & "," & rng2.Address.Replace("$", "") & ",""" & unit & """)"
+        Backup_Sheet.Backup_DoOK("计算两个日期的间隔")
+
+        rng3.Select()
+        MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")
+    End Sub
+
+    Private Sub Form_Logic102_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Textbox_rng1.Init(GLB.xlApp.ActiveCell)
+        ComboBox1.SelectedIndex = 0
+    End Sub
+
+    Private Sub Form_Logic102_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Button1.Focus()
+    End Sub
+End Class
+End Namespace

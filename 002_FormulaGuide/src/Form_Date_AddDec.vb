@@ -1,0 +1,52 @@
+Imports Microsoft.Office.Interop.Excel
+
+Namespace FormulaGuide
+Public Class Form_Date_AddDec
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rng1 As Range = Textbox_rng1.GetRange()
+        Dim rng3 As Range = Textbox_rng3.GetRange()
+        If rng1 Is Nothing Then MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        ' Only the top-left cells are compared and used.
+        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        rng1 = rng1.Cells(1, 1)
+        rng3 = rng3.Cells(1, 1)
+        Dim a As String = rng1.Address.Replace("$", "")
+        Dim n As Integer = TextBox_Num1.GetNum()
+
+        ' 天 adds days to the serial date; 月 and 年 go through EDATE in months.
+        Dim f As String
+        Select Case ComboBox1.SelectedIndex
+            Case 0
+                f = "=" & a & "+" & n
+            Case 1
+                f = "=EDATE(" & a & "," & n & ")"
+            Case Else
+                f = "=EDATE(" & a & "," & n * 12 & ")"
+        End Select
+        Backup_Sheet.Backup_RngValue(rng3)
+        rng3.Formula = f
+        Backup_Sheet.Backup_DoOK("日期加减")
+
+        rng3.Select()
+        MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")
+    End Sub
+
+    Private Sub Form_Logic102_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Textbox_rng1.Init(GLB.xlApp.ActiveCell)
+        ComboBox1.SelectedIndex = 0
+    End Sub
+
+    Private Sub Form_Logic102_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Button1.Focus()
+    End Sub
+End Class
+End Namespace

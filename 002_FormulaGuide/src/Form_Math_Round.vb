@@ -1,0 +1,43 @@
+Imports Microsoft.Office.Interop.Excel
+
+Namespace FormulaGuide
+Public Class Form_Math_Round
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rng1 As Range = Textbox_rng1.GetRange
+        Dim rng3 As Range = Textbox_rng3.GetRange
+        Dim s As String = TextBox_Formula1.GetExp(False)
+        If Not TextBox_Formula.isNumberExp(s) Then MSGTT("要保留的小数位数，只能是一个数字", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng1 Is Nothing Then MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+
+        ' Only the top-left cells are compared and used.
+        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        rng1 = rng1.Cells(1, 1)
+        rng3 = rng3.Cells(1, 1)
+
+        Backup_Sheet.Backup_RngValue(rng3)
+        ' The source loses its "$" so the formula shifts when it is copied.
+        rng3.Formula = "=ROUND(" & rng1.Address.Replace("$", "") & "," & s & ")"
+        Backup_Sheet.Backup_DoOK("四舍五入")
+
+        rng3.Select()
+        MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")
+    End Sub
+
+    Private Sub Form_Logic102_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Textbox_rng1.Init(GLB.xlApp.ActiveCell)
+    End Sub
+
+    Private Sub Form_Logic102_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Button1.Focus()
+    End Sub
+End Class
+End Namespace

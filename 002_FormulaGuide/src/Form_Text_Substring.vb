@@ -1,0 +1,52 @@
+Imports Microsoft.Office.Interop.Excel
+
+Namespace FormulaGuide
+Public Class Form_Text_Substring
+    Public Sub ShowTab(ByVal index As Integer)
+        On Error Resume Next
+        Me.TabControl1.SelectedTab = Me.TabControl1.TabPages(index)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rng1 As Range = Textbox_rng1.GetRange()
+        Dim rng3 As Range = Textbox_rng3.GetRange()
+        If rng1 Is Nothing Then MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+
+        ' Only the top-left cells are compared and used.
+        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
+            Exit Sub
+        End If
+        rng1 = rng1.Cells(1, 1)
+        rng3 = rng3.Cells(1, 1)
+        Dim a As String = rng1.Address.Replace("$", "")
+
+        Backup_Sheet.Backup_RngValue(rng3)
+        ' The selected tab decides the function.
+        If TabControl1.SelectedIndex = 0 Then
+            rng3.Formula = "=LEFT(" & a & "," & TextBox_Num1.GetNum() & ")"
+        ElseIf TabControl1.SelectedIndex = 1 Then
+            rng3.Formula = "=RIGHT(" & a & "," & TextBox_Num2.GetNum() & ")"
+        Else
+            rng3.Formula = "=MID(" & a & "," & TextBox_Num3.GetNum() & "," & TextBox_Num4.GetNum() & ")"
+        End If
+        Backup_Sheet.Backup_DoOK("截取文本")
+
+        rng3.Select()
+        MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")
+    End Sub
+
+    Private Sub Form_Logic102_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Textbox_rng1.Init(GLB.xlApp.ActiveCell)
+    End Sub
+
+    Private Sub Form_Logic102_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Button1.Focus()
+    End Sub
+End Class
+End Namespace
