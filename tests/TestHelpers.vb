@@ -71,6 +71,7 @@ End Class
 ''' </summary>
 Public Module AddInHost
     Private m_App As Excel.Application
+    Public AddIn As Microsoft.Office.Tools.AddInBase
 
     Public ReadOnly Property App As Excel.Application
         Get
@@ -78,7 +79,7 @@ Public Module AddInHost
                 StandIn.Server.ToString()
                 m_App = New Excel.Application()
                 m_App.Workbooks.Add()
-                Microsoft.Office.Tools.AddInLoader.Load("FormulaGuide.ThisAddIn", m_App)
+                AddIn = Microsoft.Office.Tools.AddInLoader.Load("FormulaGuide.ThisAddIn", m_App)
             End If
             Return m_App
         End Get
