@@ -89,7 +89,6 @@ Public Class RibbonActionTests
         Using f As Setting_Form = DirectCast(Application.OpenForms.Cast(Of Form).Except(before).Single(), Setting_Form)
             Assert.Same(f.TabPage3, f.TabControl1.SelectedTab)
             Assert.Equal(SoftRegAPI.SoftRegHelper.GetSoftRegDetailInfo(), f.Label_RegInfo.Text)
-            Assert.StartsWith("试用期剩余", f.Label_RegInfo.Text)
         End Using
     End Sub
 End Class

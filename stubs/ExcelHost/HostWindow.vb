@@ -58,6 +58,11 @@ Public Class HostWindow
         m_Timer.Start()
     End Sub
 
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then m_Timer.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     ''' <summary>
     ''' Tabs, groups, buttons and menus of the ribbon object's XML, a group's controls in columns of three;
     ''' the root's onLoad gets this window.
