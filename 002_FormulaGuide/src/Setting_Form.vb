@@ -12,25 +12,32 @@ Public Class Setting_Form
         TabControl1.SelectedTab = TabPage3
     End Sub
 
-    ' Setting the boxes here raises CheckedChanged, which writes back the value just read.
+    ' True while Load shows the stored values, so the boxes' CheckedChanged writes nothing then.
+    Private m_Loading As Boolean = False
+
     Private Sub Setting_Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        m_Loading = True
         CheckBox_EnableUndo.Checked = Backup_Sheet.GetSetting_EnableUndo()
         CheckBox_Dpi.Checked = DpiSetting.IsDpiOn()
         CheckBox_Tip.Checked = Tip.ReadIsEnableAllTip()
+        m_Loading = False
         Label_Version.Text = "版本：" & GetType(Setting_Form).Assembly.GetName().Version.ToString()
         Label_RegInfo.Text = SoftRegAPI.SoftRegHelper.GetSoftRegDetailInfo()
     End Sub
 
     Private Sub CheckBox_EnableUndo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_EnableUndo.CheckedChanged
+        If m_Loading Then Exit Sub
         Backup_Sheet.g_EnableUndo = CheckBox_EnableUndo.Checked
         Backup_Sheet.WriteSetting_EnableUndo(CheckBox_EnableUndo.Checked)
     End Sub
 
     Private Sub CheckBox_Dpi_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Dpi.CheckedChanged
+        If m_Loading Then Exit Sub
         DpiSetting.SetDPI(CheckBox_Dpi.Checked)
     End Sub
 
     Private Sub CheckBox_Tip_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Tip.CheckedChanged
+        If m_Loading Then Exit Sub
         Tip.WriteEnableAllTip(CheckBox_Tip.Checked)
     End Sub
 
