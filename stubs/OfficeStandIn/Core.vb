@@ -1,5 +1,5 @@
-' Stand-in for the Office shared library (Microsoft.Office.Core): the ribbon interfaces, COM add-ins and the
-' task pane dock positions that FormulaGuide and its host use.
+' Stand-in for the Office shared library (Microsoft.Office.Core): the ribbon interfaces and COM add-ins that
+' FormulaGuide and its host use.
 Namespace Microsoft.Office.Core
 
 Public Interface IRibbonControl
@@ -15,14 +15,6 @@ Public Interface IRibbonUI
     Sub Invalidate()
     Sub InvalidateControl(ControlID As String)
 End Interface
-
-Public Enum MsoCTPDockPosition
-    msoCTPDockPositionLeft = 0
-    msoCTPDockPositionTop = 1
-    msoCTPDockPositionRight = 2
-    msoCTPDockPositionBottom = 3
-    msoCTPDockPositionFloating = 4
-End Enum
 
 ''' <summary>
 ''' A loaded COM add-in; Object is what the add-in handed out as its automation object.

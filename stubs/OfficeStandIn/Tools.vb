@@ -106,7 +106,6 @@ Public Class CustomTaskPane
     Public ReadOnly Property Title As String
     Public Property Visible As Boolean
     Public Property Width As Integer = 300
-    Public Property DockPosition As MsoCTPDockPosition = MsoCTPDockPosition.msoCTPDockPositionRight
 
     Friend Sub New(control As UserControl, title As String)
         Me.Control = control
