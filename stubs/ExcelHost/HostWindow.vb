@@ -121,8 +121,17 @@ Public Class HostWindow
         Return item
     End Function
 
+    ''' <summary>
+    ''' As Excel does with add-in user-interface errors shown: what a callback throws is reported, and the
+    ''' window goes on.
+    ''' </summary>
     Private Sub Act(ribbon As Object, x As XElement)
-        RibbonDispatch.Invoke(ribbon, x.@onAction, x.@id, x.@tag)
+        Try
+            RibbonDispatch.Invoke(ribbon, x.@onAction, x.@id, x.@tag)
+        Catch ex As Exception
+            If TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing Then ex = ex.InnerException
+            MessageBox.Show(Me, ex.Message, x.@onAction, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         RefreshAll()
     End Sub
 
