@@ -129,7 +129,6 @@ Public Class HostWindow
         Try
             RibbonDispatch.Invoke(ribbon, x.@onAction, x.@id, x.@tag)
         Catch ex As Exception
-            If TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing Then ex = ex.InnerException
             MessageBox.Show(Me, ex.Message, x.@onAction, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         RefreshAll()
