@@ -20,18 +20,20 @@ Public Class RibbonActionTests
         Connect_2007.btn_lg(202)
         Assert.Equal("=A1/0", ws.Range("B1").Formula)
 
-        App.InputBoxHandler = Function(prompt, title, def, type) "N/A"
+        App.InputBoxHandler = Function(prompt, title, def, type) "N/A,""x"
         Connect_2007.btn_lg(202)
-        Assert.Equal("=iferror(A1/0,""N/A"")", ws.Range("B1").Formula)
+        Assert.Equal("=iferror(A1/0,""N/A,""""x"")", ws.Range("B1").Formula)
         Assert.Equal("3.14159", ws.Range("A1").Formula)
         Assert.Equal("", ws.Range("A2").Formula)
         Assert.Equal("text", ws.Range("B2").Formula)
 
+        ws.Range("A2").Formula = "=iferror(A1,0)+iferror(B1,0)"
         Connect_2007.btn_lg(203)
         Assert.Equal("=A1/0", ws.Range("B1").Formula)
+        Assert.Equal("=iferror(A1,0)+iferror(B1,0)", ws.Range("A2").Formula)
         Assert.Equal("删除iferror函数", App.UndoText)
         App.Undo()
-        Assert.Equal("=iferror(A1/0,""N/A"")", ws.Range("B1").Formula)
+        Assert.Equal("=iferror(A1/0,""N/A,""""x"")", ws.Range("B1").Formula)
         App.InputBoxHandler = Nothing
     End Sub
 
@@ -45,8 +47,10 @@ Public Class RibbonActionTests
         Assert.Equal("", ws.Range("A2").Formula)
         Assert.Equal("1", ws.Range("C3").Formula)
 
+        ws.Range("A2").Formula = "=round(A1,2)*round(B1,2)"
         Connect_2007.btn_lg(206)
         Assert.Equal("3.14159", ws.Range("A1").Formula)
+        Assert.Equal("=round(A1,2)*round(B1,2)", ws.Range("A2").Formula)
         App.Undo()
         Assert.Equal("=round(3.14159,2)", ws.Range("A1").Formula)
         App.InputBoxHandler = Nothing

@@ -101,6 +101,13 @@ Public Class SoftRegTests
     End Sub
 
     <Fact>
+    Public Sub RegistryHelper_KeyNotYetMade_GivesDefault()
+        Dim appName As String = "SoftRegTest" + Guid.NewGuid().ToString("N")
+        Assert.Equal("默认", RegistryHelper.GetValue(appName, "LoginUserName", "默认"))
+        Assert.Equal("默认", RegistryHelper.GetValue(appName, "sub", "LoginUserName", "默认"))
+    End Sub
+
+    <Fact>
     Public Sub Simple3Des_RoundTrip()
         Dim des As New Simple3Des("key")
         Dim enc As String = des.EncryptData("注册信息 abc")

@@ -30,8 +30,9 @@ Module Backup_SheetOlder
         Return True
 
 L0:
-        ' Any failure is logged and reported as False, not raised.
+        ' Any failure is logged and reported as False, not raised; alerts are turned back on.
         Call Comm.PR("ClearBackupSheet: " & Err.Description)
+        xlApp.DisplayAlerts = True
         Return False
     End Function
 

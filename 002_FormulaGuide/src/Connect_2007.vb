@@ -425,11 +425,11 @@ Module Connect_2007
         End If
         ae = errV
 
-        ' Text fallbacks are quoted so the formula returns a string, and numbers are inserted as
-        ' written. Example: entering N/A gives =iferror(A1/B1,"N/A"), and entering 0 gives
-        ' =iferror(A1/B1,0).
+        ' Text fallbacks are quoted, with their quotes doubled, so the formula returns a string, and
+        ' numbers are inserted as written. Example: entering N/A gives =iferror(A1/B1,"N/A"), and
+        ' entering 0 gives =iferror(A1/B1,0).
         If Not IsNumeric(ae) Then
-            ae = """" & ae & """"
+            ae = """" & ae.Replace("""", """""") & """"
         End If
         rop = New RangeOp(rng)
         rop.Read()
@@ -490,10 +490,11 @@ Module Connect_2007
                 If RangeOp.isFormula(fx) Then
                     fs = fx
                     ' 9 is the length of "=iferror(". The inner expression is the text between it
-                    ' and the last comma. Example: =iferror(A1/B1,0) has its last comma at index
-                    ' 14, so Substring(9, 5) gives A1/B1, written back as =A1/B1.
+                    ' and the comma that ends its first argument; a formula whose iferror closes
+                    ' before its end is left alone. Example: =iferror(A1/B1,0) has that comma at
+                    ' index 14, so Substring(9, 5) gives A1/B1, written back as =A1/B1.
                     If fs.Substring(0, 9).ToLower = "=iferror(" And fs.Last() = ")" Then
-                        start = fs.LastIndexOf(",")
+                        start = FirstArgComma(fs, 9)
                         If start >= 0 Then
                             fs = fs.Substring(9, start - 9)
                             If fs.Length > 0 Then
@@ -516,6 +517,10 @@ Module Connect_2007
         rop.Write(True)
 
         Backup_Sheet.Backup_DoOK("删除iferror函数")
+
+        If Err.Number Then
+            xlApp.StatusBar = "发生错误：" & Err.Number & "," & Err.Description
+        End If
     End Sub
     ''' <summary>
     ''' 添加round
@@ -550,7 +555,7 @@ Module Connect_2007
                 If Not defV Is Nothing Then
                     ' Only cells whose value is numeric are wrapped. Text, blanks and formulas
                     ' that return text are left alone.
-                    If IsNumeric(defV) And defV.ToString.Trim <> "" Then
+                    If IsNumeric(defV) And Not TypeOf defV Is String And defV.ToString.Trim <> "" Then
                         If RangeOp.isFormula(fx) Then
                             rop.fml(i, j) = "=round(" & fx.Substring(1) & "," & dec & ")"
                         Else
@@ -599,10 +604,11 @@ Module Connect_2007
                 fx = rop.fml(i, j)
                 If RangeOp.isFormula(fx) Then
                     fs = fx
-                    ' 7 is the length of "=round(". Example: =round(A1*1.1,2) has its last comma
-                    ' at index 13, so Substring(7, 6) gives A1*1.1, written back as =A1*1.1.
+                    ' 7 is the length of "=round(". Example: =round(A1*1.1,2) has the comma after its
+                    ' first argument at index 13, so Substring(7, 6) gives A1*1.1, written back as
+                    ' =A1*1.1; a formula whose round closes before its end is left alone.
                     If fs.Substring(0, 7).ToLower = "=round(" And fs.Last() = ")" Then
-                        start = fs.LastIndexOf(",")
+                        start = FirstArgComma(fs, 7)
                         If start >= 0 Then
                             fs = fs.Substring(7, start - 7)
                             If fs.Length > 0 Then
@@ -625,7 +631,33 @@ Module Connect_2007
         Backup_Sheet.Backup_RngValue(rng)
         rop.Write(True)
         Backup_Sheet.Backup_DoOK("删除Round函数")
+
+        If Err.Number Then
+            xlApp.StatusBar = "发生错误：" & Err.Number & "," & Err.Description
+        End If
     End Sub
+
+    ''' <summary>
+    ''' The index of the comma that ends the first argument of the call opened just before index
+    ''' first, skipping text in quotes and in inner brackets; -1 when that call closes before fs ends.
+    ''' </summary>
+    Private Function FirstArgComma(ByVal fs As String, ByVal first As Integer) As Integer
+        Dim depth As Integer = 0, quoted As Boolean = False, comma As Integer = -1
+        For k As Integer = first To fs.Length - 1
+            If fs(k) = """"c Then
+                quoted = Not quoted
+            ElseIf quoted Then
+            ElseIf fs(k) = "("c Or fs(k) = "{"c Then
+                depth += 1
+            ElseIf fs(k) = ")"c Or fs(k) = "}"c Then
+                depth -= 1
+                If depth < 0 Then Return If(k = fs.Length - 1, comma, -1)
+            ElseIf fs(k) = ","c And depth = 0 And comma < 0 Then
+                comma = k
+            End If
+        Next
+        Return -1
+    End Function
 #End Region
 
     '检测公式向导函数模块是否开启

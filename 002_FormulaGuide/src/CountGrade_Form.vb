@@ -14,7 +14,7 @@ Public Class CountGrade_Form
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -30,7 +30,7 @@ Public Class CountGrade_Form
         Dim bounds As String = "{0," & TextBox_Num1.GetNum() & "," & TextBox_Num2.GetNum() & "," & TextBox_Num3.GetNum() & "," & TextBox_Num4.GetNum() & "}"
 
         Backup_Sheet.Backup_RngValue(rng3)
-        rng3.Formula = "=LOOKUP(" & rng1.Address.Replace("$", "") & "," & bounds & ",{""不及格"",""及格"",""中"",""良"",""优""})"
+        rng3.Formula = "=LOOKUP(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & bounds & ",{""不及格"",""及格"",""中"",""良"",""优""})"
         Backup_Sheet.Backup_DoOK("成绩分等级")
 
         rng3.Select()

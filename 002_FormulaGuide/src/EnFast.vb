@@ -26,8 +26,8 @@ Module EnFast
         On Error Resume Next
         If m_bSaved = False Then Exit Sub
         With GLB.xlApp
-            .Calculation = Excel.XlCalculation.xlCalculationAutomatic
-            .EnableEvents = True
+            .Calculation = calcState
+            .EnableEvents = eventsState
         End With
         m_bSaved = False
 

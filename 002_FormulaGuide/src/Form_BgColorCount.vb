@@ -27,7 +27,7 @@ Partial Public Class Form_BgColorCount
         End If
 
         ' Writing the formula into the colour cell itself would make it refer to its own cell.
-        If b_rng.Cells(1, 1).Address = f_rng.Cells(1, 1).Address Then
+        If b_rng.Cells(1, 1).Address(External:=True) = f_rng.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -61,7 +61,7 @@ Partial Public Class Form_BgColorCount
             ' The colour cell drops its $ signs so it shifts when the formula is dragged down,
             ' while the data range stays absolute. For example, $B$2 and $A$1:$D$4 give
             ' =BgColorCount(B2,$A$1:$D$4).
-            .Formula = "=BgColorCount(" & b_rng.Address().Replace("$", "") & "," & ff_book & n_rng.Address & ")"
+            .Formula = "=BgColorCount(" & SheetPrefix(b_rng, f_rng) & b_rng.Address().Replace("$", "") & "," & ff_book & n_rng.Address & ")"
         End With
 
         '完成

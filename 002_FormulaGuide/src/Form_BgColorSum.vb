@@ -25,7 +25,7 @@ Public Class Form_BgColorSum
         ElseIf rngResult Is Nothing Then
             MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
-        ElseIf (rngTable.Cells(1, 1).Address = rngResult.Cells(1, 1).Address) Then
+        ElseIf (rngTable.Cells(1, 1).Address(External:=True) = rngResult.Cells(1, 1).Address(External:=True)) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -47,7 +47,7 @@ Public Class Form_BgColorSum
         Call Backup_RngValue(rngResult)
         ' The colour cell loses its "$" so it shifts when the formula is filled down; the data
         ' range keeps its absolute address so every copy sums the same range.
-        rngResult.Formula = "=" & "BgColorSum(" & rngTable.Address.Replace("$", "") & "," & sRngValue & rngValue.Address & ")"
+        rngResult.Formula = "=" & "BgColorSum(" & SheetPrefix(rngTable, rngResult) & rngTable.Address.Replace("$", "") & "," & sRngValue & rngValue.Address & ")"
         '执行备份操作
         Call Backup_DoOK("按背景色求和")
         rngResult.Select()

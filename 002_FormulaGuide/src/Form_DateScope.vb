@@ -16,7 +16,7 @@ Public Class Form_DateScope
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         If sSta = "" And sEnd = "" Then MSGTT("日期范围：请至少输入一个内容", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         If sSta <> "" And Not IsDate(sSta) Or sEnd <> "" And Not IsDate(sEnd) Then MSGTT("日期格式不正确", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If

@@ -15,7 +15,7 @@ Public Class Form_DateTimeCount
         If rng2 Is Nothing Then MSGTT("还未选择：结束日期", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         ' The target must differ from both sources; only top-left cells are compared.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Or rng2.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Or rng2.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -26,7 +26,7 @@ Public Class Form_DateTimeCount
         ' The list order 天 月 年 matches DATEDIF's units d, m, y.
         Dim unit As String = {"d", "m", "y"}(ComboBox1.SelectedIndex)
         Backup_Sheet.Backup_RngValue(rng3)
-        rng3.Formula = "=DATEDIF(" & rng1.Address.Replace("$", "") & "," & rng2.Address.Replace("$", "") & ",""" & unit & """)"
+        rng3.Formula = "=DATEDIF(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & SheetPrefix(rng2, rng3) & rng2.Address.Replace("$", "") & ",""" & unit & """)"
         Backup_Sheet.Backup_DoOK("计算两个日期的间隔")
 
         rng3.Select()

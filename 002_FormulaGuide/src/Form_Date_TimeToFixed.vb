@@ -19,14 +19,14 @@ Public Class Form_Date_TimeToFixed
             Exit Sub
         End If
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
         rng1 = rng1.Cells(1, 1)
         rng3 = rng3.Cells(1, 1)
         ' Relative, so the formula shifts when it is copied.
-        Dim a As String = rng1.Address.Replace("$", "")
+        Dim a As String = SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "")
 
         ' The old value must be backed up before the formula overwrites it.
         Backup_Sheet.Backup_RngValue(rng3)

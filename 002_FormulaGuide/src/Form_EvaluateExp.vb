@@ -22,9 +22,9 @@ Public Class Form_EvaluateExp
             MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
-        ' Only top-left cells are compared; Address carries no sheet name, so the same address on
-        ' another sheet is refused too.
-        If rngf.Cells(1, 1).Address = rngR.Cells(1, 1).Address Then
+        ' Only top-left cells are compared, with their book and sheet, so the same address on
+        ' another sheet is taken.
+        If rngf.Cells(1, 1).Address(External:=True) = rngR.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
@@ -36,7 +36,7 @@ Public Class Form_EvaluateExp
 
         ' Removing "$" makes the reference relative: "$B$3" gives "=EvaluateExp(B3)", which shifts
         ' when copied.
-        rngR.Formula = "=EvaluateExp(" & rngf.Address().Replace("$", "") & ")"
+        rngR.Formula = "=EvaluateExp(" & SheetPrefix(rngf, rngR) & rngf.Address().Replace("$", "") & ")"
 
         Backup_Sheet.Backup_DoOK("表达式转计算结果")
         rngR.Select()

@@ -27,7 +27,7 @@ Public Class Form_EvaluateRange
 
         ' Only the top-left cells are compared, since only those are used below; the same cell
         ' would make the formula refer to itself.
-        If rng.Cells(1, 1).Address = aimRng.Cells(1, 1).Address Then
+        If rng.Cells(1, 1).Address(External:=True) = aimRng.Cells(1, 1).Address(External:=True) Then
             Call Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -39,7 +39,7 @@ Public Class Form_EvaluateRange
         Call Backup_Sheet.Backup_RngValue(aimRng)
         ' Dollar signs are stripped so the reference is relative, e.g. $D$10 becomes D10, and the
         ' formula shifts if copied elsewhere.
-        aimRng.Formula = "=EvaluateRange(" & rng.Address().Replace("$", "") & ")"
+        aimRng.Formula = "=EvaluateRange(" & SheetPrefix(rng, aimRng) & rng.Address().Replace("$", "") & ")"
         ' 备份启用
         Call Backup_Sheet.Backup_DoOK("表达式中的单元格转成对应数值")
         aimRng.Select()

@@ -27,7 +27,7 @@ Public Class Form_FgColorCount
             Comm.MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
-        If rngAriFgColor.Cells(1, 1).Address = rngReceiveFormula.Cells(1, 1).Address Then
+        If rngAriFgColor.Cells(1, 1).Address(External:=True) = rngReceiveFormula.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -53,7 +53,7 @@ Public Class Form_FgColorCount
         ' The colour cell loses its $ signs so it shifts when the formula is filled down, while
         ' the data range keeps its absolute address and stays fixed. The target cell is backed up
         ' just before this write.
-        rngReceiveFormula.Formula = "=FgColorCount(" & rngAriFgColor.Address.Replace("$", "") _
+        rngReceiveFormula.Formula = "=FgColorCount(" & SheetPrefix(rngAriFgColor, rngReceiveFormula) & rngAriFgColor.Address.Replace("$", "") _
                                                         & "," & SqmShtNames & rngAriReceiveFormula.Address & ")"
         ' Closes the backup taken before the formula was written, under this label.
         Backup_Sheet.Backup_DoOK("按字体颜色求个数")

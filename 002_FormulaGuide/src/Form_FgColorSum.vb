@@ -33,7 +33,7 @@ Public Class Form_FgColorSum
             Exit Sub
         End If
 
-        If r_bijiao.Cells(1, 1).Address = r_save.Cells(1, 1).Address Then
+        If r_bijiao.Cells(1, 1).Address(External:=True) = r_save.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -55,7 +55,7 @@ Public Class Form_FgColorSum
         Backup_RngValue(r_save)
         ' The criterion address loses its "$" so it shifts when the formula is filled down, while
         ' the sum range stays absolute, e.g. =FgColorSum(A1,$A$1:$C$5).
-        r_save.Formula = "=FgColorSum(" & r_bijiao.Address.Replace("$", "") & "," & txt & r_qiuhe.Address & ")"
+        r_save.Formula = "=FgColorSum(" & SheetPrefix(r_bijiao, r_save) & r_bijiao.Address.Replace("$", "") & "," & txt & r_qiuhe.Address & ")"
         Backup_DoOK("按字体颜色求和")
         r_save.Select()
         MSGTT("已录入公式到：" & r_save.Address.Replace("$", "") & "。 接下来请下拉公式即可！", MsgBoxStyle.OkOnly, "公式向导")

@@ -18,7 +18,7 @@ Public Class Form_Find2
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Or rng2.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Or rng2.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -28,7 +28,7 @@ Public Class Form_Find2
         ' The lookup value loses its "$" and moves with each copy; the table keeps them, with a
         ' '[Book]Sheet'! prefix when on another sheet. Unchecked 精确查找 gives an approximate match.
         Backup_Sheet.Backup_RngValue(rng3)
-        rng3.Formula = "=HLOOKUP(" & rng1.Address.Replace("$", "") & "," & SheetPrefix(rng2, rng3) & rng2.Address & "," & n & "," & If(CheckBox1.Checked, "FALSE", "TRUE") & ")"
+        rng3.Formula = "=HLOOKUP(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & SheetPrefix(rng2, rng3) & rng2.Address & "," & n & "," & If(CheckBox1.Checked, "FALSE", "TRUE") & ")"
         Backup_Sheet.Backup_DoOK("HLOOKUP查找")
 
         rng3.Select()

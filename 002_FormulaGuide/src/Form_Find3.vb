@@ -18,8 +18,8 @@ Public Class Form_Find3
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared.
-        Dim sTar As String = rng3.Cells(1, 1).Address
-        If rng1.Cells(1, 1).Address = sTar Or rng2.Cells(1, 1).Address = sTar Or rng4.Cells(1, 1).Address = sTar Then
+        Dim sTar As String = rng3.Cells(1, 1).Address(External:=True)
+        If rng1.Cells(1, 1).Address(External:=True) = sTar Or rng2.Cells(1, 1).Address(External:=True) = sTar Or rng4.Cells(1, 1).Address(External:=True) = sTar Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -30,7 +30,7 @@ Public Class Form_Find3
         ' result range, so the result may lie left of the lookup column. The value loses its "$";
         ' both ranges keep them, with a '[Book]Sheet'! prefix when on another sheet.
         Backup_Sheet.Backup_RngValue(rng3)
-        rng3.Formula = "=INDEX(" & SheetPrefix(rng4, rng3) & rng4.Address & ",MATCH(" & rng1.Address.Replace("$", "") & "," & SheetPrefix(rng2, rng3) & rng2.Address & ",0))"
+        rng3.Formula = "=INDEX(" & SheetPrefix(rng4, rng3) & rng4.Address & ",MATCH(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & SheetPrefix(rng2, rng3) & rng2.Address & ",0))"
         Backup_Sheet.Backup_DoOK("反向查找")
 
         rng3.Select()

@@ -24,9 +24,9 @@ Public Class Form_GetBgColor
             Comm.MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
-        ' Address omits the sheet name, so the same cell address on two different sheets is also
-        ' rejected here.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        ' The external address holds the book and sheet, so the same cell address on two different
+        ' sheets is taken here.
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -37,7 +37,7 @@ Public Class Form_GetBgColor
         Backup_Sheet.Backup_RngValue(rng3)
 
         ' Dropping "$" makes the reference relative, e.g. $B$2 gives =BgColor(B2).
-        rng3.Formula = "=BgColor(" & rng1.Address.Replace("$", "") & ")"
+        rng3.Formula = "=BgColor(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & ")"
         Backup_Sheet.Backup_DoOK("提取背景颜色")
         rng3.Select()
         Comm.MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")

@@ -12,9 +12,9 @@ Public Class Form_GetComment
         If rng1 Is Nothing Then MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
-        ' Only the top-left cells are compared, and Address omits the sheet, so the same address
-        ' on another sheet is also refused.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        ' Only the top-left cells are compared, with their book and sheet, so the same address
+        ' on another sheet is taken.
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -24,7 +24,7 @@ Public Class Form_GetComment
         ' Back up the target before the formula overwrites it.
         Backup_Sheet.Backup_RngValue(rng3)
         '特色自定义函数
-        rng3.Formula = "=GetComment(" & rng1.Address.Replace("$", "") & ")"
+        rng3.Formula = "=GetComment(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & ")"
         Backup_Sheet.Backup_DoOK("提取批注内容")
 
         rng3.Select()

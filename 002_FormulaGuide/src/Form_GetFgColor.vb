@@ -18,7 +18,7 @@ Public Class Form_GetFgColor
             MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导")
         ElseIf rngOut Is Nothing Then
             MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
-        ElseIf rng.Cells(1, 1).Address = rngOut.Cells(1, 1).Address Then
+        ElseIf rng.Cells(1, 1).Address(External:=True) = rngOut.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
         Else
             rng = rng.Cells(1, 1)
@@ -27,7 +27,7 @@ Public Class Form_GetFgColor
             Backup_Sheet.Backup_RngValue(rngOut)
             ' Dollar signs are stripped so the formula holds a relative reference, which Excel
             ' shifts when the cell is copied or filled.
-            rngOut.Formula = "=FgColor(" + rng.Address.Replace("$", "") + ")"
+            rngOut.Formula = "=FgColor(" + SheetPrefix(rng, rngOut) + rng.Address.Replace("$", "") + ")"
             Backup_Sheet.Backup_DoOK("提取字体颜色")
             rngOut.Select()
             MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")

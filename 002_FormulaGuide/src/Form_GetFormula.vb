@@ -23,7 +23,7 @@ Public Class Form_GetFormula
         End If
 
         ' Only top-left cells are compared and used; larger selections shrink to their first cell.
-        If rng.Cells(1, 1).Address() = rngF.Cells(1, 1).Address() Then
+        If rng.Cells(1, 1).Address(External:=True) = rngF.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -37,7 +37,7 @@ Public Class Form_GetFormula
         Backup_Sheet.Backup_RngValue(rngF)
         ' Removing "$" makes the reference relative, e.g. $B$3 becomes B3, so the formula shifts
         ' if copied.
-        rngF.Formula = "=GetFormula(" & rng.Address.Replace("$", "") & ")"
+        rngF.Formula = "=GetFormula(" & SheetPrefix(rng, rngF) & rng.Address.Replace("$", "") & ")"
 
         Backup_Sheet.Backup_DoOK("提取公式")
         rngF.Select()

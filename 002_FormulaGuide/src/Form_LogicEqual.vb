@@ -16,7 +16,7 @@ Public Class Form_LogicEqual
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' The target must differ from both sources; only top-left cells are compared.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Or rng2.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Or rng2.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -26,7 +26,7 @@ Public Class Form_LogicEqual
 
         Backup_Sheet.Backup_RngValue(rng3)
         ' EXACT also tells upper from lower case, which "=" does not.
-        rng3.Formula = "=EXACT(" & rng1.Address.Replace("$", "") & "," & rng2.Address.Replace("$", "") & ")"
+        rng3.Formula = "=EXACT(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & SheetPrefix(rng2, rng3) & rng2.Address.Replace("$", "") & ")"
         Backup_Sheet.Backup_DoOK("判断两个单元格是否完全相同")
 
         rng3.Select()

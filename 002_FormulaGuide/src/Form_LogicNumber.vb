@@ -16,7 +16,7 @@ Public Class Form_LogicNumber
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -25,7 +25,7 @@ Public Class Form_LogicNumber
 
         Backup_Sheet.Backup_RngValue(rng3)
         ' The two results are quoted when they are text and left as they are when they are numbers.
-        rng3.Formula = "=IF(" & rng1.Address.Replace("$", "") & ComboBox1.Text & s & "," & TextBox_Formula2.GetExp(False) & "," & TextBox_Formula3.GetExp(False) & ")"
+        rng3.Formula = "=IF(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & ComboBox1.Text & s & "," & TextBox_Formula2.GetExp(False) & "," & TextBox_Formula3.GetExp(False) & ")"
         Backup_Sheet.Backup_DoOK("数字条件判断")
 
         rng3.Select()

@@ -15,7 +15,7 @@ Public Class Form_Logic_ContainString
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -25,7 +25,7 @@ Public Class Form_Logic_ContainString
         Backup_Sheet.Backup_RngValue(rng3)
         ' FIND is case-sensitive and gives an error when the text is missing, so ISNUMBER turns it
         ' into TRUE or FALSE.
-        rng3.Formula = "=ISNUMBER(FIND(" & s & "," & rng1.Address.Replace("$", "") & "))"
+        rng3.Formula = "=ISNUMBER(FIND(" & s & "," & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "))"
         Backup_Sheet.Backup_DoOK("判断是否包含指定文本")
 
         rng3.Select()

@@ -24,7 +24,7 @@ Public Class Form_Logic_IfError
         End If
 
         ' Only each selection's top-left cell is compared and used.
-        If rngA.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rngA.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -36,7 +36,7 @@ Public Class Form_Logic_IfError
         Backup_Sheet.Backup_RngValue(rng3)
         ' Dollar signs are stripped so the reference is relative, e.g. $B$2 becomes "=IFERROR(B2,
         ' …)", and the formula adjusts if copied elsewhere.
-        rng3.Formula = "=IFERROR(" & rngA.Address(, , XlReferenceStyle.xlA1).Replace("$", "") & ", " & myExp1 & ")"
+        rng3.Formula = "=IFERROR(" & SheetPrefix(rngA, rng3) & rngA.Address(, , XlReferenceStyle.xlA1).Replace("$", "") & ", " & myExp1 & ")"
         Backup_Sheet.Backup_DoOK("判断单元格中公式是否错误")
 
         rng3.Select()

@@ -14,7 +14,7 @@ Public Class Form_Logic_NullCell
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -23,7 +23,7 @@ Public Class Form_Logic_NullCell
 
         Backup_Sheet.Backup_RngValue(rng3)
         ' ISBLANK is FALSE for a cell holding a formula that returns "".
-        rng3.Formula = "=IF(ISBLANK(" & rng1.Address.Replace("$", "") & ")," & TextBox_Formula1.GetExp(False) & "," & TextBox_Formula2.GetExp(False) & ")"
+        rng3.Formula = "=IF(ISBLANK(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & ")," & TextBox_Formula1.GetExp(False) & "," & TextBox_Formula2.GetExp(False) & ")"
         Backup_Sheet.Backup_DoOK("判断单元格是否为空")
 
         rng3.Select()

@@ -39,18 +39,19 @@ Public Class Form_MLookup
         S = "" : 目标表名 = ""
 
         ' The search range gets a '[book]sheet'! prefix only when its sheet or workbook name
-        ' differs from the condition's.
-        If 条件.Worksheet.Name = 条件案例.Worksheet.Name And 条件.Worksheet.Parent.name = 条件案例.Worksheet.Parent.name Then
+        ' differs from the result cell's.
+        If 结果存放.Worksheet.Name = 条件案例.Worksheet.Name And 结果存放.Worksheet.Parent.name = 条件案例.Worksheet.Parent.name Then
         Else
             目标表名 = "'" & "[" & 条件案例.Worksheet.Parent.name & "]" & 条件案例.Worksheet.Name & "'!" '在不同表中的处理
         End If
 
         ' The condition address drops its $ signs so it shifts when the formula is filled down;
         ' the search range keeps them and stays fixed.
-        S = "=MLookup(" & 条件.Address.Replace("$", "") & "," & 目标表名 & 条件案例.Address & "," & CStr(CDec(TextBox1.Text)) & "," & CStr(CDec(TextBox2.Text)) & ")"
+        S = "=MLookup(" & SheetPrefix(条件, 结果存放) & 条件.Address.Replace("$", "") & "," & 目标表名 & 条件案例.Address & "," & CStr(CDec(TextBox1.Text)) & "," & CStr(CDec(TextBox2.Text)) & ")"
         ' The backup is taken before the formula overwrites the cell.
         Backup_Sheet.Backup_RngValue(结果存放)
         结果存放.Formula = S
+        If Err.Number <> 0 Then MSGTT("发生错误：" & Err.Description, MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         Backup_Sheet.Backup_DoOK("Mlookup高级查找")
         结果存放.Select()
 

@@ -14,7 +14,7 @@ Public Class Form_Math_Decimal
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -22,7 +22,7 @@ Public Class Form_Math_Decimal
         rng3 = rng3.Cells(1, 1)
 
         ' The source loses its "$" so the formula shifts when it is copied.
-        Dim a As String = rng1.Address.Replace("$", "")
+        Dim a As String = SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "")
         Backup_Sheet.Backup_RngValue(rng3)
         rng3.Formula = "=" & a & "-INT(" & a & ")"
         Backup_Sheet.Backup_DoOK("取小数部分")

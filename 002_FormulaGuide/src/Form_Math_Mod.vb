@@ -17,7 +17,7 @@ Public Class Form_Math_Mod
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -26,7 +26,7 @@ Public Class Form_Math_Mod
 
         Backup_Sheet.Backup_RngValue(rng3)
         ' The source loses its "$" so the formula shifts when it is copied.
-        rng3.Formula = "=MOD(" & rng1.Address.Replace("$", "") & "," & s & ")"
+        rng3.Formula = "=MOD(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & s & ")"
         Backup_Sheet.Backup_DoOK("求余数")
 
         rng3.Select()

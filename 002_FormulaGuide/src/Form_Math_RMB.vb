@@ -14,7 +14,7 @@ Public Class Form_Math_RMB
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -22,7 +22,7 @@ Public Class Form_Math_RMB
         rng3 = rng3.Cells(1, 1)
 
         ' The source loses its "$" so the formula shifts when it is copied.
-        Dim a As String = rng1.Address.Replace("$", "")
+        Dim a As String = SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "")
         Backup_Sheet.Backup_RngValue(rng3)
         ' Yuan from the whole part; jiao and fen from the amount in fen, rounded, or 整 when both are zero.
         rng3.Formula = String.Format("=IF({0}<0,""负"","""")&TEXT(INT(ABS({0})),""[DBNum2]"")&""元""&IF(MOD(ROUND(ABS({0})*100,0),100)=0,""整"",TEXT(INT(MOD(ROUND(ABS({0})*100,0),100)/10),""[DBNum2]"")&""角""&TEXT(MOD(ROUND(ABS({0})*100,0),10),""[DBNum2]"")&""分"")", a)

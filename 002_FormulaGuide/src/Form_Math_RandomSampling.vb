@@ -34,7 +34,7 @@ Public Class Form_Math_RandomSampling
         Backup_Sheet.Backup_RngValue(RngTo)
         ' Dropping "$" makes the reference relative, so copying the cell shifts it. b is written
         ' as True or False, which Excel reads as a boolean.
-        RngTo.Formula = "=RandomSampling(" & Rng.Address.Replace("$", "") & _
+        RngTo.Formula = "=RandomSampling(" & SheetPrefix(Rng, RngTo) & Rng.Address.Replace("$", "") & _
                         "," & c & "," & b & ")"
         Backup_Sheet.Backup_DoOK("随机抽取")
         RngTo.Select()

@@ -25,7 +25,7 @@ Public Class Form_Math_Round2
             Exit Sub
         End If
         ' If the target were the source, the formula would refer to its own cell and be circular.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -37,7 +37,7 @@ Public Class Form_Math_Round2
         Backup_Sheet.Backup_RngValue(rng3)
         ' Dropping the $ signs makes the reference relative, so copying the formula elsewhere
         ' shifts the source cell with it.
-        rng3.Formula = "=RoundEx(" & rng1.Address.Replace("$", "") & "," & s & ")"
+        rng3.Formula = "=RoundEx(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & s & ")"
         Backup_Sheet.Backup_DoOK("四舍六入五留单")
 
         rng3.Select()

@@ -17,7 +17,7 @@ Public Class Form_MergeCellsCount
             Comm.MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
-        If rng.Cells(1, 1).Address = rngR.Cells(1, 1).Address Then
+        If rng.Cells(1, 1).Address(External:=True) = rngR.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
@@ -29,7 +29,7 @@ Public Class Form_MergeCellsCount
         Backup_Sheet.Backup_RngValue(rngR)
         ' Replace("$", "") makes the reference relative, so a merged cell at $A$11 gives
         ' =MergeCellsCount(A11).
-        rngR.Formula = "=MergeCellsCount(" & rng.Address.Replace("$", "") & ")"
+        rngR.Formula = "=MergeCellsCount(" & SheetPrefix(rng, rngR) & rng.Address.Replace("$", "") & ")"
 
         Backup_Sheet.Backup_DoOK("合并单元格求个数")
         rngR.Select()

@@ -17,7 +17,7 @@ Public Class Form_MergeSum
         If rngSave Is Nothing Then Comm.MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         ' Only top-left cells are compared, so an overlapping target that starts elsewhere still
         ' passes.
-        If rng.Cells(1, 1).Address = rngSave.Cells(1, 1).Address Then Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+        If rng.Cells(1, 1).Address(External:=True) = rngSave.Cells(1, 1).Address(External:=True) Then Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         If rng.Row <> rngMerge.Row Then
             If MsgBox("求和区域与参考的合并单元格不在同一行上,是否继续", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
@@ -34,9 +34,9 @@ Public Class Form_MergeSum
         Backup_Sheet.Backup_RngValue(rngSave)
 
         ' Dollar signs are stripped so the formula holds relative references, e.g.
-        ' =MergeSum(A4,B4). The addresses carry no sheet name, so they resolve on the target
-        ' cell's sheet. The old value must be backed up before this write so it can be undone.
-        rngSave.Formula = "=MergeSum(" & rng.Address.Replace("$", "") & "," & rngMerge.Address.Replace("$", "") & ")"
+        ' =MergeSum(A4,B4). An address on another sheet than the target's gets its '[Book]Sheet'!
+        ' prefix. The old value must be backed up before this write so it can be undone.
+        rngSave.Formula = "=MergeSum(" & SheetPrefix(rng, rngSave) & rng.Address.Replace("$", "") & "," & SheetPrefix(rngMerge, rngSave) & rngMerge.Address.Replace("$", "") & ")"
 
         '备份 
         Backup_Sheet.Backup_DoOK("合并单元格求和")

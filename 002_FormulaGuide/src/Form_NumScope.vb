@@ -62,6 +62,7 @@ Public Class Form_NumScope
     ' This must run before the formula is written so the previous content is saved.
     Call Backup_Sheet.Backup_RngValue(tar)
     tar.Formula = "=" & final
+    If Err.Number <> 0 Then Call MSGTT("发生错误：" & Err.Description, MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
     Call Backup_Sheet.Backup_DoOK("数字范围统计")
     Call MSGTT("公式设置完成", MsgBoxStyle.OkOnly, "公式向导")
     Call tar.Select()

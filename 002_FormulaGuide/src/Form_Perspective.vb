@@ -75,13 +75,13 @@ Public Class Form_Perspective
             If rngTo.Worksheet.Name = sName Then
                 '不加前缀
             Else
-                ' Quotes keep sheet names with spaces valid.
-                sPrefix = "'" & sName & "'!" '加表名
+                ' Quotes keep sheet names with spaces valid; an apostrophe in a name is doubled.
+                sPrefix = "'" & sName.Replace("'", "''") & "'!" '加表名
             End If
 
-            ' Writing into the source's first cell on its own sheet would make the formula refer
+            ' Writing into a cell of the source range on its own sheet would make the formula refer
             ' to itself.
-            If rngT.Cells(1, 1).Address = rngTo.Cells(1, 1).Address And rngTo.Worksheet.Name = sName Then
+            If rngTo.Worksheet.Name = sName AndAlso GLB.xlApp.Intersect(rngT, rngTo) IsNot Nothing Then
                 Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
                 Exit Sub
             End If
@@ -105,6 +105,7 @@ Public Class Form_Perspective
         ' The backup must precede the write so the undo step restores the old value.
         Backup_Sheet.Backup_RngValue(rngTo)
         rngTo.Formula = "=" & sGs
+        If Err.Number <> 0 Then Comm.MSGTT("发生错误：" & Err.Description, MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         Call Backup_Sheet.Backup_DoOK("透视单元格" & ComboBox1.Text)
         Call Comm.MSGTT("公式设置完成", MsgBoxStyle.OkOnly, "公式向导")

@@ -22,7 +22,7 @@ Public Class Form_TextCommon
 
         ' Only top-left cells are compared. The target must differ from both sources, or the
         ' formula would refer to its own cell and make a circular reference.
-        If oRng1.Cells(1, 1).Address = oRng3.Cells(1, 1).Address Or oRng2.Cells(1, 1).Address = oRng3.Cells(1, 1).Address Then
+        If oRng1.Cells(1, 1).Address(External:=True) = oRng3.Cells(1, 1).Address(External:=True) Or oRng2.Cells(1, 1).Address(External:=True) = oRng3.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -40,9 +40,9 @@ Public Class Form_TextCommon
         If TabControl1.SelectedIndex = 0 Then
             ' Dropping "$" makes the references relative, e.g. "$A$1" becomes "A1", so the formula
             ' shifts if copied elsewhere.
-            oRng3.Formula = "=TextOverlap(" & oRng1.Address().Replace("$", "") & "," & oRng2.Address().Replace("$", "") & ")"
+            oRng3.Formula = "=TextOverlap(" & SheetPrefix(oRng1, oRng3) & oRng1.Address().Replace("$", "") & "," & SheetPrefix(oRng2, oRng3) & oRng2.Address().Replace("$", "") & ")"
         Else
-            oRng3.Formula = "=TextCommon(" & oRng1.Address().Replace("$", "") & "," & oRng2.Address().Replace("$", "") & ")"
+            oRng3.Formula = "=TextCommon(" & SheetPrefix(oRng1, oRng3) & oRng1.Address().Replace("$", "") & "," & SheetPrefix(oRng2, oRng3) & oRng2.Address().Replace("$", "") & ")"
         End If
 
         ''备份该单元格信息

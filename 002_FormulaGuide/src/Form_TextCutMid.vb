@@ -46,8 +46,8 @@ Public Class Form_TextCutMid
             Exit Sub
         End If
 
-        ' Only the top-left cell of each range is compared, by address.
-        If tR.Cells(1, 1).Address = cndNew.Cells(1, 1).Address Then
+        ' Only the top-left cell of each range is compared, by address with book and sheet.
+        If tR.Cells(1, 1).Address(External:=True) = cndNew.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -77,7 +77,7 @@ Public Class Form_TextCutMid
         Dim strFormula As String = ""
 
         '引用样式：Excel.XlReferenceStyle.xlA1
-        Dim sTgt As String = tR.Address(, , Excel.XlReferenceStyle.xlA1).Replace("$", "")
+        Dim sTgt As String = SheetPrefix(tR, cndNew) & tR.Address(, , Excel.XlReferenceStyle.xlA1).Replace("$", "")
 
         If rd6.Checked = True Then
             '参数原始值：结束
@@ -87,22 +87,23 @@ Public Class Form_TextCutMid
             intNum2 = TextBox_Num6.GetNum()
             If (ComboBox2.Text = "从右数") Then intNum2 = -(intNum2)
             If strTxt2 = String.Empty Then Comm.MSGTT("终止：文本不可为空", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
-            strFormula = "CutMid(" & sTgt & "," & intNum1 & ",""" & strTxt1 & """," & intNum2 & ",""" & strTxt2 & """)"
+            strFormula = "CutMid(" & sTgt & "," & intNum1 & ",""" & strTxt1.Replace("""", """""") & """," & intNum2 & ",""" & strTxt2.Replace("""", """""") & """)"
 
         ElseIf rdLastPos.Checked Then
-            strFormula = "CutMid2(" & sTgt & "," & intNum1 & ",""" & strTxt1 & """)"
+            strFormula = "CutMid2(" & sTgt & "," & intNum1 & ",""" & strTxt1.Replace("""", """""") & """)"
         Else
             '参数原始值：长度
             Dim intNum4 As Integer = TextBox_Num4.GetNum()
             ' Leftward length is passed as a negative count to CutMid2.
             If ComboBox3.Text = "向左" Then intNum4 = -(intNum4)
-            strFormula = "CutMid2(" & sTgt & "," & intNum1 & ",""" & strTxt1 & """," & intNum4 & ")"
+            strFormula = "CutMid2(" & sTgt & "," & intNum1 & ",""" & strTxt1.Replace("""", """""") & """," & intNum4 & ")"
         End If
 
         ' The old value is backed up before the formula overwrites it, and the backup is completed
         ' after the write, so this order keeps undo working.
         Backup_Sheet.Backup_RngValue(cndNew)
         cndNew.Formula = "=" & strFormula
+        If Err.Number <> 0 Then Comm.MSGTT("发生错误：" & Err.Description, MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         Backup_Sheet.Backup_DoOK("截取中间（指定文本）")
 
         Comm.MSGTT("公式设置完成", MsgBoxStyle.OkOnly, "公式向导")

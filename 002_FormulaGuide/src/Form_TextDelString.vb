@@ -32,7 +32,7 @@ Public Class Form_TextDelString
             Return
         End If
         ' This compares first cells only; a formula in the source cell would refer to itself.
-        If SrcRng.Cells(1, 1).Address = TarRng.Cells(1, 1).Address Then
+        If SrcRng.Cells(1, 1).Address(External:=True) = TarRng.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
@@ -40,7 +40,7 @@ Public Class Form_TextDelString
         SrcRng = SrcRng.Cells(1, 1)
         ' The dollar signs are stripped so the reference is relative and shifts if the formula is
         ' copied to other cells.
-        SrcAddr = SrcRng.Address.Replace("$", "")
+        SrcAddr = SheetPrefix(SrcRng, TarRng) & SrcRng.Address.Replace("$", "")
 
         TarRng = TarRng.Cells(1, 1)
 
@@ -113,13 +113,13 @@ Public Class Form_TextDelString
             Comm.MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
-        If SrcRng.Cells(1, 1).Address = TarRng.Cells(1, 1).Address Then
+        If SrcRng.Cells(1, 1).Address(External:=True) = TarRng.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
 
         SrcRng = SrcRng.Cells(1, 1)
-        SrcAddr = SrcRng.Address.Replace("$", "")
+        SrcAddr = SheetPrefix(SrcRng, TarRng) & SrcRng.Address.Replace("$", "")
 
         TarRng = TarRng.Cells(1, 1)
 
@@ -145,8 +145,8 @@ Public Class Form_TextDelString
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ' With errors resumed, a failing Excel call is skipped and the next statement still runs,
-        ' including the completion message.
+        ' With errors resumed, a failing Excel call is skipped and the next statement still runs;
+        ' a failed write is reported in place of the completion message.
         On Error Resume Next
 
         Dim SrcRng As Excel.Range = Textbox_rng2.GetRange()
@@ -164,7 +164,7 @@ Public Class Form_TextDelString
             Return
         End If
 
-        If SrcRng.Cells(1, 1).Address() = TarRng.Cells(1, 1).Address() Then
+        If SrcRng.Cells(1, 1).Address(External:=True) = TarRng.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Return
         End If
@@ -219,7 +219,7 @@ Public Class Form_TextDelString
         TarRng = TarRng.Cells(1, 1)
         TarFormula = ""
 
-        SrcAddr = SrcRng.Address.Replace("$", "")
+        SrcAddr = SheetPrefix(SrcRng, TarRng) & SrcRng.Address.Replace("$", "")
 
         If Me.rd5.Checked Or Me.rd6.Checked Then
             ' Quotes are doubled so the marker text survives as an Excel string literal: a"b
@@ -236,6 +236,7 @@ Public Class Form_TextDelString
 
         Backup_Sheet.Backup_RngValue(TarRng)
         TarRng.Formula = "=" + TarFormula
+        If Err.Number <> 0 Then Comm.MSGTT("发生错误：" & Err.Description, MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         Backup_Sheet.Backup_DoOK("删除中间")
         Comm.MSGTT("公式设置完成", MsgBoxStyle.OkOnly, "公式向导")
         TarRng.Select()

@@ -22,7 +22,7 @@ Public Class Form_TextGetExp
         End If
         ' Only the top-left cells are compared, because a formula pointing at its own cell would
         ' be a circular reference.
-        If myR1.Cells(1, 1).Address = myR3.Cells(1, 1).Address Then
+        If myR1.Cells(1, 1).Address(External:=True) = myR3.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -32,7 +32,7 @@ Public Class Form_TextGetExp
         Backup_Sheet.Backup_RngValue(myR3)
         ' Dropping "$" makes the reference relative, so "$B$2" becomes "B2" and shifts if the
         ' formula is copied.
-        myR3.Formula = "=TextGetExp(" & myR1.Address.Replace("$", "") & ")"
+        myR3.Formula = "=TextGetExp(" & SheetPrefix(myR1, myR3) & myR1.Address.Replace("$", "") & ")"
         Backup_Sheet.Backup_DoOK("提取算式")
         myR3.Select()
         Comm.MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")

@@ -19,7 +19,7 @@ Public Class Form_TextGetNum
         End If
         ' Only the top-left cells are compared; a target equal to the source would make the
         ' formula refer to itself.
-        If rng.Cells(1, 1).Address = rngr.Cells(1, 1).Address Then
+        If rng.Cells(1, 1).Address(External:=True) = rngr.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -30,7 +30,7 @@ Public Class Form_TextGetNum
         Backup_Sheet.Backup_RngValue(rngr)
         ' Dropping "$" gives a relative reference, e.g. $B$2 becomes B2, so the formula shifts
         ' when copied.
-        rngr.Formula = "=TextGetNum(" + rng.Address.Replace("$", "") + ")"
+        rngr.Formula = "=TextGetNum(" + SheetPrefix(rng, rngr) + rng.Address.Replace("$", "") + ")"
         Backup_Sheet.Backup_DoOK("提取数字")
         rngr.Select()
         Comm.MSGTT("公式设置完成！", MsgBoxStyle.OkOnly, "公式向导")

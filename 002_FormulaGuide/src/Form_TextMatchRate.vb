@@ -25,7 +25,7 @@ Public Class Form_TextMatchRate
         End If
         ' Only the top-left cells are compared, so a larger range that merely contains the target
         ' still passes.
-        If Rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Or Rng2.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If Rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Or Rng2.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", vbOKOnly, "公式向导")
             Exit Sub
         End If
@@ -37,7 +37,7 @@ Public Class Form_TextMatchRate
         Backup_RngValue(rng3) '先备份
         ' Stripping "$" makes the references relative ($A$1 becomes A1), so copying the formula
         ' shifts them.
-        rng3.Formula = "=TextMatchRate(" + Rng1.Address().Replace("$", "") + "," + Rng2.Address().Replace("$", "") + ")"
+        rng3.Formula = "=TextMatchRate(" + SheetPrefix(Rng1, rng3) + Rng1.Address().Replace("$", "") + "," + SheetPrefix(Rng2, rng3) + Rng2.Address().Replace("$", "") + ")"
         Backup_DoOK("比较文本相似度")
         rng3.Select()
         MSGTT("公式设置完成！", vbOKOnly, "公式向导")

@@ -14,7 +14,7 @@ Public Class Form_TextSplit
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -26,7 +26,7 @@ Public Class Form_TextSplit
         Dim start As Integer = (TextBox_Num1.GetNum() - 1) * 100 + 1
 
         Backup_Sheet.Backup_RngValue(rng3)
-        rng3.Formula = "=TRIM(MID(SUBSTITUTE(" & rng1.Address.Replace("$", "") & "," & TextBox_Formula1.GetExp(False) & ",REPT("" "",100))," & start & ",100))"
+        rng3.Formula = "=TRIM(MID(SUBSTITUTE(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & "," & TextBox_Formula1.GetExp(False) & ",REPT("" "",100))," & start & ",100))"
         Backup_Sheet.Backup_DoOK("按分隔符提取第N段")
 
         rng3.Select()

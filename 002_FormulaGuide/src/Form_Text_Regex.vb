@@ -15,7 +15,7 @@ Public Class Form_Text_Regex
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -25,7 +25,7 @@ Public Class Form_Text_Regex
         Backup_Sheet.Backup_RngValue(rng3)
         '特色自定义函数
         ' The pattern is always a text literal, with its quotes doubled.
-        rng3.Formula = "=RegexString(" & rng1.Address.Replace("$", "") & ",""" & TextBox1.Text.Replace("""", """""") & """)"
+        rng3.Formula = "=RegexString(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & ",""" & TextBox1.Text.Replace("""", """""") & """)"
         Backup_Sheet.Backup_DoOK("正则提取")
 
         rng3.Select()

@@ -18,13 +18,13 @@ Public Class Form_Text_Substring
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
         rng1 = rng1.Cells(1, 1)
         rng3 = rng3.Cells(1, 1)
-        Dim a As String = rng1.Address.Replace("$", "")
+        Dim a As String = SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "")
 
         Backup_Sheet.Backup_RngValue(rng3)
         ' The selected tab decides the function.

@@ -14,7 +14,7 @@ Public Class Form_Text_Trim
         If rng3 Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
         ' Only the top-left cells are compared and used.
-        If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+        If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -23,7 +23,7 @@ Public Class Form_Text_Trim
 
         Backup_Sheet.Backup_RngValue(rng3)
         ' TRIM drops leading and trailing spaces and leaves single spaces between words.
-        rng3.Formula = "=TRIM(" & rng1.Address.Replace("$", "") & ")"
+        rng3.Formula = "=TRIM(" & SheetPrefix(rng1, rng3) & rng1.Address.Replace("$", "") & ")"
         Backup_Sheet.Backup_DoOK("删除多余空格")
 
         rng3.Select()

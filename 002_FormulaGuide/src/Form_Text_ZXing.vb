@@ -15,7 +15,7 @@ Public Class Form_Text_ZXing
             MSGTT("请先选择一块区域", vbOKOnly, "公式向导") : Exit Sub
         ElseIf rng2 Is Nothing Then
             MSGTT("请先选择一个存放公式的单元格", vbOKOnly, "公式向导") : Exit Sub
-        ElseIf rng1.Cells(1, 1).Address = rng2.Cells(1, 1).Address Then
+        ElseIf rng1.Cells(1, 1).Address(External:=True) = rng2.Cells(1, 1).Address(External:=True) Then
             MSGTT("存放公式的单元格不能是原单元格", vbOKOnly, "公式向导") : Exit Sub
         End If
         rng1 = rng1.Cells(1, 1)
@@ -24,7 +24,7 @@ Public Class Form_Text_ZXing
         ' Dollar signs are stripped so references stay relative if the formula is copied. The code
         ' type is passed as the combo index, so the item order in InitcmbCode fixes its meaning.
         rng2.Formula = "=" & "QRCodeZXing(" _
-            & rng1.Address.Replace("$", "") & "," & rng2.Address.Replace("$", "") & "," _
+            & SheetPrefix(rng1, rng2) & rng1.Address.Replace("$", "") & "," & rng2.Address.Replace("$", "") & "," _
             & CStr(Me.cmbCode.SelectedIndex) & "," & CStr(Me.NumWidth.Value) & "," & CStr(Me.NumHeight.Value) & ")"
         Backup_Sheet.Backup_DoOK("生成" & Me.cmbCode.Text)
         rng2.Select()

@@ -25,7 +25,7 @@ Public Class Form_ZhCode
         End If
         ' Compares top-left cells only, because a formula in its own source cell would refer to
         ' itself.
-        If (xlRngS.Cells(1, 1).Address = xlRngF.Cells(1, 1).Address) Then
+        If (xlRngS.Cells(1, 1).Address(External:=True) = xlRngF.Cells(1, 1).Address(External:=True)) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -39,7 +39,7 @@ Public Class Form_ZhCode
         Backup_Sheet.Backup_RngValue(xlRngF)                                              'α【备份】
 
         ' Removing "$" makes the reference relative: "$B$2" gives "=ZhCode(B2)".
-        xlRngF.Formula = "=ZhCode(" + xlRngS.Address.Replace("$", "") + ")"
+        xlRngF.Formula = "=ZhCode(" + SheetPrefix(xlRngS, xlRngF) + xlRngS.Address.Replace("$", "") + ")"
         Backup_Sheet.Backup_DoOK("获取汉字区位码")                                        'α【备份】
 
         xlRngF.Select()

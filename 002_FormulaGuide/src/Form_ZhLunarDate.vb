@@ -18,7 +18,7 @@ Public Class Form_ZhLunarDate
         If Not rng1 Is Nothing Then
             ' Only the top-left cells are compared, because a formula that points at its own cell
             ' would be circular.
-            If rng1.Cells(1, 1).Address = rng3.Cells(1, 1).Address Then
+            If rng1.Cells(1, 1).Address(External:=True) = rng3.Cells(1, 1).Address(External:=True) Then
                 Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
                 Return
             End If
@@ -36,7 +36,7 @@ Public Class Form_ZhLunarDate
             rng1 = rng1.Cells(1, 1)
             ' Dollar signs are stripped so the reference stays relative. For example, $B$2 becomes
             ' B2.
-            rng3.Formula = "=ZhLunarDate(" & rng1.Address(ReferenceStyle:=Excel.XlReferenceStyle.xlA1).Replace("$", "") & ")"
+            rng3.Formula = "=ZhLunarDate(" & SheetPrefix(rng1, rng3) & rng1.Address(ReferenceStyle:=Excel.XlReferenceStyle.xlA1).Replace("$", "") & ")"
         End If
 
         Backup_Sheet.Backup_DoOK("阳历转农历")

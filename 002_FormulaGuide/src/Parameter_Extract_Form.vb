@@ -70,6 +70,7 @@ Public Class Parameter_Extract_Form
             valsreturn = valsreturn.Replace(parameter1, value1)
         Next
         rFormula.Formula = valsreturn
+        If Err.Number <> 0 Then Comm.MSGTT("发生错误：" & Err.Description, MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
         Close()
     End Sub
 

@@ -159,7 +159,8 @@ Public Class RangeHelper
 
     Public Shared Function HasHiddenCells(ByVal all As Excel.Range) As Boolean
         On Error Resume Next
-        Dim cellsCount As Integer = all.Cells.Count, visibleCellCount As Integer = all.SpecialCells(Excel.XlCellType.xlCellTypeVisible).Cells.Count
+        ' On one cell SpecialCells covers the sheet's used area, so only its part inside all counts.
+        Dim cellsCount As Integer = all.Cells.Count, visibleCellCount As Integer = GLB.xlApp.Intersect(all, all.SpecialCells(Excel.XlCellType.xlCellTypeVisible)).Cells.Count
         ' If either count is 0, including a count that failed and stayed 0, the addresses are
         ' compared instead.
         If cellsCount > 0 And visibleCellCount > 0 Then

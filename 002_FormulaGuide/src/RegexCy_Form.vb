@@ -21,7 +21,7 @@ Public Class RegexCy_Form
             Case 1
                 patt = "-?[1-9]\d*"
             Case 2
-                patt = "-?[1-9]\d*.\d*|0.\d*[1-9]\d*"
+                patt = "-?[1-9]\d*\.\d*|0\.\d*[1-9]\d*"
             Case 3
                 patt = "[\u4e00-\u9fa5]"
             Case 4

@@ -4,12 +4,13 @@ Namespace SoftRegAPI
 Public Class RegistryHelper
 
     Public Shared Function GetValue(ByVal appName As String, ByVal key As String, ByVal defaultValue As String) As String
-        Dim retValue As String = ""
+        Dim retValue As String = defaultValue
         Try
             Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
             Dim appKey As RegistryKey = LocalMachineKey.OpenSubKey("SOFTWARE\" & appName)
             If appKey IsNot Nothing Then
                 retValue = appKey.GetValue(key, defaultValue)
+                appKey.Close()
             End If
         Catch ex As Exception
 
@@ -24,6 +25,7 @@ Public Class RegistryHelper
             Dim appKey As RegistryKey = LocalMachineKey.CreateSubKey("SOFTWARE\" & appName)
             If appKey IsNot Nothing Then
                 appKey.SetValue(key, v)
+                appKey.Close()
                 success = True
             End If
         Catch ex As Exception
@@ -33,12 +35,13 @@ Public Class RegistryHelper
     End Function
 
     Public Shared Function GetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal defaultValue As String) As String
-        Dim retValue As String = ""
+        Dim retValue As String = defaultValue
         Try
             Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
             Dim appKey As RegistryKey = LocalMachineKey.OpenSubKey("SOFTWARE\" & seg0 & "\\" & seg1)
             If appKey IsNot Nothing Then
                 retValue = appKey.GetValue(key, defaultValue)
+                appKey.Close()
             End If
         Catch ex As Exception
 
@@ -53,6 +56,7 @@ Public Class RegistryHelper
             Dim appKey As RegistryKey = LocalMachineKey.CreateSubKey("SOFTWARE\" & seg0 & "\\" & seg1)
             If appKey IsNot Nothing Then
                 appKey.SetValue(key, v)
+                appKey.Close()
                 success = True
             End If
         Catch ex As Exception
