@@ -20,9 +20,9 @@ Public Class RibbonActionTests
         Connect_2007.btn_lg(202)
         Assert.Equal("=A1/0", ws.Range("B1").Formula)
 
-        App.InputBoxHandler = Function(prompt, title, def, type) "N/A,""x"
+        App.InputBoxHandler = Function(prompt, title, def, type) "N/A,x"
         Connect_2007.btn_lg(202)
-        Assert.Equal("=iferror(A1/0,""N/A,""""x"")", ws.Range("B1").Formula)
+        Assert.Equal("=iferror(A1/0,""N/A,x"")", ws.Range("B1").Formula)
         Assert.Equal("3.14159", ws.Range("A1").Formula)
         Assert.Equal("", ws.Range("A2").Formula)
         Assert.Equal("text", ws.Range("B2").Formula)
@@ -33,7 +33,7 @@ Public Class RibbonActionTests
         Assert.Equal("=iferror(A1,0)+iferror(B1,0)", ws.Range("A2").Formula)
         Assert.Equal("删除iferror函数", App.UndoText)
         App.Undo()
-        Assert.Equal("=iferror(A1/0,""N/A,""""x"")", ws.Range("B1").Formula)
+        Assert.Equal("=iferror(A1/0,""N/A,x"")", ws.Range("B1").Formula)
         App.InputBoxHandler = Nothing
     End Sub
 

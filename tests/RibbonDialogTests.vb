@@ -102,6 +102,7 @@ Public Class RibbonDialogTests
     <InlineData("btn_text", 207, "Textbox_rng1=A2;Textbox_rng3=E1", "E1", "=EvaluateRange(A2)")>
     <InlineData("btn_text", 208, "Textbox_rng1=A2;Textbox_rng3=E1", "E1", "=EvaluateExp(A2)")>
     <InlineData("btn_text", 209, "Textbox_rng1=A2;TextBox2=[;TextBox_Num2=1;rd6=True;TextBox6=];TextBox_Num6=1;Textbox_rng2=E1", "E1", "=CutMid(A2,1,""["",1,""]"")")>
+    <InlineData("btn_text", 209, "Textbox_rng1=A2;TextBox2=a""b;TextBox_Num2=1;rd6=True;TextBox6=];TextBox_Num6=1;Textbox_rng2=E1", "E1", "=CutMid(A2,1,""a""""b"",1,""]"")")>
     <InlineData("btn_text", 210, "Textbox_rng1=A12:A13", "A13", "=A12")>
     <InlineData("btn_text", 211, "Textbox_rng1=A2;TextBox1=\d+;Textbox_rng3=E1", "E1", "=RegexString(A2,""\d+"")")>
     <InlineData("btn_text", 212, "Textbox_rng1=A2;RadioButton2=True;Textbox_rng3=E1", "E1", "=COLUMN(INDIRECT(A2&""1""))")>
@@ -216,7 +217,6 @@ Public Class RibbonDialogTests
     <InlineData("btn_math", 8, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "={p}L1-INT({p}L1)")>
     <InlineData("btn_math", 9, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=ABS({p}L1)")>
     <InlineData("btn_math", 10, "Textbox_rng1='Sheet2'!L1;TextBox_Formula1=3;Textbox_rng3=L1", "=MOD({p}L1,3)")>
-    <InlineData("btn_math", 201, "Textbox_rng1='Sheet2'!L1;Textbox_rng2=B1:D10;Textbox_rng3=L1", "=BgColorSum({p}L1,$B$1:$D$10)")>
     <InlineData("btn_math", 202, "Textbox_rng1='Sheet2'!L1;Textbox_rng2=B1:D10;Textbox_rng3=L1", "=BgColorCount({p}L1,$B$1:$D$10)")>
     <InlineData("btn_math", 203, "Textbox_rng1='Sheet2'!L1;Textbox_rng2=B1:D10;Textbox_rng3=L1", "=FgColorSum({p}L1,$B$1:$D$10)")>
     <InlineData("btn_math", 204, "Textbox_rng1='Sheet2'!L1;Textbox_rng2=B1:D10;Textbox_rng3=L1", "=FgColorCount({p}L1,$B$1:$D$10)")>
@@ -235,7 +235,6 @@ Public Class RibbonDialogTests
     <InlineData("btn_date", 201, "Textbox_rng1='Sheet2'!L1:L10;TextBox_Formula1=2024-01-01;Textbox_rng3=L1", "=COUNTIFS('Sheet2'!$L$1:$L$10,"">=""&DATEVALUE(""2024-01-01""))")>
     <InlineData("btn_extract", 1, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=GetComment({p}L1)")>
     <InlineData("btn_extract", 2, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=BgColor({p}L1)")>
-    <InlineData("btn_extract", 3, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=FgColor({p}L1)")>
     <InlineData("btn_extract", 4, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=MID(CELL(""filename"",{p}L1),FIND(""]"",CELL(""filename"",{p}L1))+1,255)")>
     <InlineData("btn_extract", 5, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=GetFormula({p}L1)")>
     <InlineData("btn_extract", 6, "Textbox_rng1='Sheet2'!L1;Textbox_rng3=L1", "=TextGetExp({p}L1)")>

@@ -26,7 +26,7 @@ Module AddinHelper
             End With
             Process.Start(si)
         Catch ex As Exception
-
+            Comm.PR("readdin err:" & ex.Message)
         End Try
         Comm.PR("readdin has exit")
     End Sub

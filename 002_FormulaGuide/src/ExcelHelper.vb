@@ -97,10 +97,11 @@ Public Class ExcelHelper
     Public Shared Function IsTooManyCells(ByVal r As Range) As Boolean
         On Error Resume Next
         If r Is Nothing Then Return True
-        If r.Cells.Count < 65530 Then
-            Return False
-        Else
+        ' A count that overflows, as on a whole sheet, raises; Resume Next then goes on to Return True.
+        If r.Cells.Count >= 65530 Then
             Return True
+        Else
+            Return False
         End If
     End Function
 
@@ -259,6 +260,7 @@ L1:
                 If System.IO.File.Exists(exeExcel & "Excel.exe") Then
                     version = Convert.ToDouble(versionLists(I))
                 End If
+                key.Close()
             End If
         Next
         Return version
@@ -509,7 +511,7 @@ L1:
             For I = total_rows To firstRow Step -1
                 If Not isBlankRange(rng.Rows(I)) Then Return I
             Next
-            lastRow = firstRow - 1
+            lastRow = firstRow
         Else
             lastRow = total_rows
         End If
@@ -541,7 +543,7 @@ L1:
             For I = total_cols To firstCol Step -1
                 If Not isBlankRange(rng.Columns(I)) Then Return I
             Next
-            lastCol = firstCol - 1
+            lastCol = firstCol
         Else
             lastCol = total_cols
         End If

@@ -17,6 +17,10 @@ Public Class Gif_Form
     Private Sub Gif_Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         showGif()
     End Sub
+    Private Sub Gif_Form_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ' The picture keeps its file open until it is disposed.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+    End Sub
     Public Sub showGif()
         ' A missing file leaves the picture empty and the plain title instead of throwing.
         If System.IO.File.Exists(m_gifPath) Then

@@ -4,16 +4,16 @@ Namespace FormulaGuide
 Public Class RegistryHelper
 
     ''' <summary>
-    ''' Returns "" when the key is missing or reading fails; defaultValue only when the key exists
-    ''' without this value.
+    ''' Returns defaultValue when the key or the value is missing or reading fails.
     ''' </summary>
     Public Shared Function GetValue(ByVal appName As String, ByVal key As String, ByVal defaultValue As String) As String
-        Dim sValue As String = ""
+        Dim sValue As String = defaultValue
         Try
             Dim lmRegistry As RegistryKey = Registry.CurrentUser
             Dim k1 As RegistryKey = lmRegistry.OpenSubKey("SOFTWARE\\VelnoMex\\" & appName)
             If k1 IsNot Nothing Then
                 sValue = CStr(k1.GetValue(key, defaultValue))
+                k1.Close()
             End If
         Catch ex As Exception
         End Try
@@ -28,6 +28,7 @@ Public Class RegistryHelper
             Dim k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & appName)
             If k1 IsNot Nothing Then
                 k1.SetValue(key, v)
+                k1.Close()
                 b = True
             End If
         Catch ex As Exception
@@ -43,11 +44,12 @@ Public Class RegistryHelper
         Dim b As Boolean = False
         Try
             Dim lmRegistry As RegistryKey = Registry.CurrentUser
-            Dim k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & appName)
-            If k1 IsNot Nothing Then
-                k1.DeleteSubKey(key)
-                b = True
-            End If
+            Using k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & appName)
+                If k1 IsNot Nothing Then
+                    k1.DeleteSubKey(key)
+                    b = True
+                End If
+            End Using
         Catch ex As Exception
         End Try
         Return b
@@ -57,12 +59,13 @@ Public Class RegistryHelper
     '应用+浮动窗体
 
     Public Shared Function GetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal defaultValue As String) As String
-        Dim sValue As String = ""
+        Dim sValue As String = defaultValue
         Try
             Dim lmRegistry As RegistryKey = Registry.CurrentUser
             Dim k1 As RegistryKey = lmRegistry.OpenSubKey("SOFTWARE\\VelnoMex\\" & seg0 & "\\" & seg1)
             If k1 IsNot Nothing Then
                 sValue = CStr(k1.GetValue(key, defaultValue))
+                k1.Close()
             End If
         Catch ex As Exception
         End Try
@@ -76,6 +79,7 @@ Public Class RegistryHelper
             Dim k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & seg0 & "\\" & seg1)
             If k1 IsNot Nothing Then
                 k1.SetValue(key, v)
+                k1.Close()
                 b = True
             End If
         Catch ex As Exception

@@ -99,7 +99,8 @@ Partial Public Class SheetsSelectCur
         Me.ToolStripLabel1.ToolTipText = "已选" & nSelected & "个表"
     End Sub
 
-    Private Sub CkListBox1_SelectedValueChanged(sender As Object, e As EventArgs) Handles CkListBox1.SelectedValueChanged
+    ' A tick of the highlighted item changes no selection, so mouse and key releases refresh too.
+    Private Sub CkListBox1_SelectedValueChanged(sender As Object, e As EventArgs) Handles CkListBox1.SelectedValueChanged, CkListBox1.MouseUp, CkListBox1.KeyUp
         refreshState()
     End Sub
     ''' <summary>

@@ -185,6 +185,7 @@ Public Class WpsHelper
             If ido.GetDataPresent(System.Windows.Forms.DataFormats.EnhancedMetafile) Then ' 高分屏有可能取到空对象
                 Dim mfile As System.Drawing.Imaging.Metafile = MetafileHelper.GetEnhMetafileOnClipboard(System.IntPtr.Zero)
                 bmp = New Bitmap(mfile)
+                mfile.Dispose()
             End If
 
             ' Formats are tried in order: enhanced metafile, then PNG, then plain bitmap. The

@@ -185,7 +185,7 @@ Partial Public Class chatGPT_Panel
             excelFormulas = New List(Of String)()
         End If
 
-        Dim regex As New Regex("=[A-Za-z]+\([\s\S]*?\)")
+        Dim regex As New Regex("=[A-Za-z]+\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\)")
         Dim matches As MatchCollection = regex.Matches(text)
 
         For Each match As Match In matches
@@ -367,13 +367,14 @@ Partial Public Class chatGPT_Panel
         Dim col As Integer = 1
         For Each cell As Range In CurSelection
             If Not String.IsNullOrEmpty(cell.Value) Then
-                s = s & cell.Value.ToString & Chr(9)
-                col += 1
-                If col > columnCount Then
-                    s = s & vbCrLf
-                    row += 1
-                    col = 1
-                End If
+                s = s & cell.Value.ToString
+            End If
+            s = s & Chr(9)
+            col += 1
+            If col > columnCount Then
+                s = s & vbCrLf
+                row += 1
+                col = 1
             End If
         Next
         If s.Length > 500 Then
@@ -422,12 +423,13 @@ Partial Public Class chatGPT_Panel
 
         ElseIf rdoGenerateVBA.Checked Then
             Dim thisWb As Workbook = GLB.xlApp.ActiveWorkbook
+            Dim vbComp As Microsoft.Vbe.Interop.VBComponent = Nothing
             Try
                 ' 获取功能区VBA代码（假设功能区VBA代码已保存到funVbaCode字符串中）
                 Dim wbVBAProj As Microsoft.Vbe.Interop.VBProject = GLB.xlApp.ActiveWorkbook.VBProject
                 Dim funVbaCode As String = RichTextBox2.Text
                 ' 将功能区VBA代码写入Excel工作簿
-                Dim vbComp As Microsoft.Vbe.Interop.VBComponent = thisWb.VBProject.VBComponents.Add(vbext_ComponentType.vbext_ct_StdModule)
+                vbComp = thisWb.VBProject.VBComponents.Add(vbext_ComponentType.vbext_ct_StdModule)
                 vbComp.Name = "MyModule"
 
                 ' 解析VBA代码，获取主程序入口
@@ -443,6 +445,8 @@ Partial Public Class chatGPT_Panel
                 thisWb.Application.Run("MyModule." & mainMacroName)
                 VBComponentRemove(wbVBAProj, vbComp.Name)
             Catch ex As Exception
+                ' The added module goes also when the macro fails, so a later run can add it again.
+                If vbComp IsNot Nothing Then VBComponentRemove(thisWb.VBProject, vbComp.Name)
                 MSGTT(ex.Message, MsgBoxStyle.OkOnly, "公式向导")
             End Try
         ElseIf rdoAnalyticFormula.Checked Then

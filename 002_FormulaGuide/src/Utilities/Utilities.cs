@@ -182,13 +182,16 @@ namespace FormulaGuide
     {
         public static string GetValue(string appName, string key, string defaultValue)
         {
-            string result = "";
+            string result = defaultValue;
             try
             {
                 Microsoft.Win32.RegistryKey rootReg = Microsoft.Win32.Registry.CurrentUser;
                 Microsoft.Win32.RegistryKey reg = rootReg.OpenSubKey(@"Software\" + appName);
                 if (reg != null)
+                {
                     result = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(reg.GetValue(key, defaultValue));
+                    reg.Close();
+                }
             }
             catch (Exception exp)
             { }
@@ -204,6 +207,7 @@ namespace FormulaGuide
                 if (reg != null)
                 {
                     reg.SetValue(key, v);
+                    reg.Close();
                     result = true;
                 }
             }
@@ -213,13 +217,16 @@ namespace FormulaGuide
         }
         public static string GetValue(string seg0, string seg1, string key, string defaultValue)
         {
-            string result = "";
+            string result = defaultValue;
             try
             {
                 Microsoft.Win32.RegistryKey rootReg = Microsoft.Win32.Registry.CurrentUser;
                 Microsoft.Win32.RegistryKey reg = rootReg.OpenSubKey(@"Software\" + seg0 + "\\" + seg1);
                 if (reg != null)
+                {
                     result = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(reg.GetValue(key, defaultValue));
+                    reg.Close();
+                }
             }
             catch (Exception exp)
             { }
@@ -235,6 +242,7 @@ namespace FormulaGuide
                 if (reg != null)
                 {
                     reg.SetValue(key, v);
+                    reg.Close();
                     result = true;
                 }
             }
