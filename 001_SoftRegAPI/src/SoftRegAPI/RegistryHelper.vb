@@ -6,8 +6,7 @@ Public Class RegistryHelper
     Public Shared Function GetValue(ByVal appName As String, ByVal key As String, ByVal defaultValue As String) As String
         Dim retValue As String = defaultValue
         Try
-            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
-            Dim appKey As RegistryKey = LocalMachineKey.OpenSubKey("SOFTWARE\" & appName)
+            Dim appKey As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\" & appName)
             If appKey IsNot Nothing Then
                 retValue = appKey.GetValue(key, defaultValue)
                 appKey.Close()
@@ -21,8 +20,7 @@ Public Class RegistryHelper
     Public Shared Function SetValue(ByVal appName As String, ByVal key As String, ByVal v As String) As Boolean
         Dim success As Boolean = False
         Try
-            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
-            Dim appKey As RegistryKey = LocalMachineKey.CreateSubKey("SOFTWARE\" & appName)
+            Dim appKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\" & appName)
             If appKey IsNot Nothing Then
                 appKey.SetValue(key, v)
                 appKey.Close()
@@ -34,11 +32,10 @@ Public Class RegistryHelper
         Return success
     End Function
 
-    Public Shared Function GetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal defaultValue As String) As String
+    Public Shared Function GetValue(ByVal appName As String, ByVal sectionName As String, ByVal key As String, ByVal defaultValue As String) As String
         Dim retValue As String = defaultValue
         Try
-            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
-            Dim appKey As RegistryKey = LocalMachineKey.OpenSubKey("SOFTWARE\" & seg0 & "\\" & seg1)
+            Dim appKey As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\" & appName & "\" & sectionName)
             If appKey IsNot Nothing Then
                 retValue = appKey.GetValue(key, defaultValue)
                 appKey.Close()
@@ -49,11 +46,10 @@ Public Class RegistryHelper
         Return retValue
     End Function
 
-    Public Shared Function SetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal v As String) As Boolean
+    Public Shared Function SetValue(ByVal appName As String, ByVal sectionName As String, ByVal key As String, ByVal v As String) As Boolean
         Dim success As Boolean = False
         Try
-            Dim LocalMachineKey As RegistryKey = Registry.CurrentUser
-            Dim appKey As RegistryKey = LocalMachineKey.CreateSubKey("SOFTWARE\" & seg0 & "\\" & seg1)
+            Dim appKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\" & appName & "\" & sectionName)
             If appKey IsNot Nothing Then
                 appKey.SetValue(key, v)
                 appKey.Close()
