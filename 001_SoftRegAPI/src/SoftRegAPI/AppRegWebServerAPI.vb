@@ -38,7 +38,7 @@ Public Class AppRegWebServerAPI
         Return myhttp_post(postStr)
     End Function
 
-    Private Function myhttp_post(ByVal e As String) As String
+    Private Function myhttp_post(ByVal postStr As String) As String
         '创建http_request请求 
         Dim httpRequest = DirectCast(WebRequest.Create(TheAppRegWebServerURL), HttpWebRequest)
         '请求头 
@@ -47,11 +47,10 @@ Public Class AppRegWebServerAPI
         ' 以form表单方式
         httpRequest.ContentType = "application/x-www-form-urlencoded"
         httpRequest.Method = "POST"
-        httpRequest.ContentLength = e.Length
+        httpRequest.ContentLength = postStr.Length
         '调用writer 输出请求实体内容
         '发起http请求 
-        Dim temp As Encoding = System.Text.Encoding.UTF8
-        Dim bys As Byte() = temp.GetBytes(e)
+        Dim bys As Byte() = Encoding.UTF8.GetBytes(postStr)
         httpRequest.ContentLength = bys.Length
         Dim newStream As System.IO.Stream = httpRequest.GetRequestStream()
 
@@ -67,7 +66,7 @@ Public Class AppRegWebServerAPI
         End Try
 
         Dim receiveStream As Stream = netResponse.GetResponseStream()
-        Dim reader As New StreamReader(receiveStream, temp)
+        Dim reader As New StreamReader(receiveStream, Encoding.UTF8)
         Dim out = reader.ReadToEnd()
         reader.Close()
         receiveStream.Close()

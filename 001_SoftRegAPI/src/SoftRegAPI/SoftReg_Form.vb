@@ -1,7 +1,7 @@
 Namespace SoftRegAPI
 Public Class SoftReg_Form
     Private m_HomePageUrl As String = "http://www.softreg.example"
-    Private m_m_BuyUrl As String = "http://shop.softreg.example/item.htm?id=1000000000"
+    Private m_BuyUrl As String = "http://shop.softreg.example/item.htm?id=1000000000"
     Private m_BuyPriceInfo As String = ""
     Private m_Title As String = "软件注册"
     Private m_BuyIntroduce As String = "感谢您的使用！本软件的试用期已经结束了，我们期待您的支持！" + vbCrLf + vbCrLf + "需要购买注册，请点击链接""购买页面""。了解我们，请点击""主页"""
@@ -12,7 +12,7 @@ Public Class SoftReg_Form
 
         ' Add any initialization after the InitializeComponent() call.
         m_HomePageUrl = HomePageUrl
-        m_m_BuyUrl = BuyUrl
+        m_BuyUrl = BuyUrl
         m_BuyPriceInfo = BuyPriceInfo
         m_Title = _Title
         m_BuyIntroduce = BuyIntroduce
@@ -29,7 +29,7 @@ Public Class SoftReg_Form
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' If the URL cannot be opened, the error is swallowed and the dialog stays open.
         On Error Resume Next
-        System.Diagnostics.Process.Start(m_m_BuyUrl)
+        System.Diagnostics.Process.Start(m_BuyUrl)
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
@@ -39,7 +39,7 @@ Public Class SoftReg_Form
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         On Error Resume Next
-        System.Diagnostics.Process.Start(m_m_BuyUrl)
+        System.Diagnostics.Process.Start(m_BuyUrl)
     End Sub
 
     ''' <summary>
@@ -71,11 +71,11 @@ Public Class SoftReg_Form
         Else
             Me.p_MachineReg.Visible = False
             Me.p_Unreg.Visible = True
-            Dim pMacinsName As String = ""
-            Dim pMacinsSerial As String = ""
-            pSoftRegUility.GetRegInfo(pMacinsName, pMacinsSerial)
+            Dim pRegName As String = ""
+            Dim pRegSerial As String = ""
+            pSoftRegUility.GetRegInfo(pRegName, pRegSerial)
 
-            Me.lbl_reginfo.Text = "已被""" + pMacinsName + """注册"
+            Me.lbl_reginfo.Text = "已被""" + pRegName + """注册"
         End If
     End Sub
 
