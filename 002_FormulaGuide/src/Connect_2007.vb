@@ -26,7 +26,6 @@ Module Connect_2007
     Sub btn_SolveOnline_act(control As Microsoft.Office.Core.IRibbonControl)
         ' Resume Next keeps a missing protocol handler from raising out of the ribbon callback.
         On Error Resume Next
-        Dim qq2 As String = "http://wpa.qq.com/msgrd?v=3&uin=10000&site=qq&menu=yes"
         System.Diagnostics.Process.Start("tencent://message/?uin=10000")
     End Sub
     Sub btn_ExcelVedio_act()
@@ -481,11 +480,9 @@ Module Connect_2007
         rop = New RangeOp(rng)
         rop.Read()
 
-        Dim defV As Object
         Dim fs As String
         For i = 1 To rop.rows
             For j = 1 To rop.cols
-                defV = rop.data(i, j)
                 fx = rop.fml(i, j)
                 If RangeOp.isFormula(fx) Then
                     fs = fx
@@ -596,11 +593,9 @@ Module Connect_2007
         rop = New RangeOp(rng)
         rop.Read()
 
-        Dim defV As Object
         Dim fs As String
         For i = 1 To rop.rows
             For j = 1 To rop.cols
-                defV = rop.data(i, j)
                 fx = rop.fml(i, j)
                 If RangeOp.isFormula(fx) Then
                     fs = fx
@@ -705,7 +700,7 @@ er:
         Dim ty As Type = Type.GetTypeFromProgID("FormulaUDF.UDF")
         ' Creating an instance only checks that the ProgID is registered and can be activated. The
         ' object is not kept.
-        Dim obj As Object = Activator.CreateInstance(ty)
+        Activator.CreateInstance(ty)
 
         ' After a success Err.Description is empty, so this clears the status bar. After a failure
         ' it shows the reason.
@@ -714,11 +709,9 @@ er:
 
     Private Function IsOfficex64() As Boolean
         On Error Resume Next
-        Dim coder As String
         Dim ret As Boolean = False
-        coder = xlApp.ProductCode
         ' The 21st character of ProductCode being "1" is taken to mean 64-bit Excel.
-        If String.Equals("1", coder.Substring(20, 1), StringComparison.InvariantCulture) Then
+        If String.Equals("1", xlApp.ProductCode.Substring(20, 1), StringComparison.InvariantCulture) Then
             ret = True
         End If
         Return ret
