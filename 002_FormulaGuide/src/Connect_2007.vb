@@ -414,36 +414,36 @@ Module Connect_2007
 
         Dim fx As String
         Dim rop As RangeOp
-        Dim ae As String
-        Dim defV As Object
+        Dim fallback As String
+        Dim cellValue As Object
         ' Type 3 accepts a number or text. Cancel returns the Boolean False, which the next check
         ' treats as abort.
         Dim errV = xlApp.InputBox("若计算结果为错误，则返回值为:", "添加iferror函数，返回指定错误内容", , , , , , 3)
         If errV.GetType.Name = GetType(Boolean).Name Then
             If errV = False Then Exit Sub
         End If
-        ae = errV
+        fallback = errV
 
         ' Text fallbacks are quoted, with their quotes doubled, so the formula returns a string, and
         ' numbers are inserted as written. Example: entering N/A gives =iferror(A1/B1,"N/A"), and
         ' entering 0 gives =iferror(A1/B1,0).
-        If Not IsNumeric(ae) Then
-            ae = """" & ae.Replace("""", """""") & """"
+        If Not IsNumeric(fallback) Then
+            fallback = """" & fallback.Replace("""", """""") & """"
         End If
         rop = New RangeOp(rng)
         rop.Read()
         For i = 1 To rop.rows
             For j = 1 To rop.cols
-                defV = rop.data(i, j)
+                cellValue = rop.data(i, j)
                 fx = rop.fml(i, j)
                 ' Empty and blank cells are skipped and keep their contents.
-                If Not defV Is Nothing Then
-                    If defV.ToString.Trim <> "" Then
+                If Not cellValue Is Nothing Then
+                    If cellValue.ToString.Trim <> "" Then
                         If RangeOp.isFormula(fx) Then
-                            rop.fml(i, j) = "=iferror(" & fx.Substring(1) & "," & ae & ")"
+                            rop.fml(i, j) = "=iferror(" & fx.Substring(1) & "," & fallback & ")"
                         Else
                             ' Constants are written back unchanged so that Write keeps them.
-                            rop.fml(i, j) = defV
+                            rop.fml(i, j) = cellValue
                             '以下将会设置为公式格式化
                         End If
                     End If
@@ -476,7 +476,7 @@ Module Connect_2007
 
         Dim fx As String
         Dim rop As RangeOp
-        Dim start As Long
+        Dim comma As Long
         rop = New RangeOp(rng)
         rop.Read()
 
@@ -491,9 +491,9 @@ Module Connect_2007
                     ' before its end is left alone. Example: =iferror(A1/B1,0) has that comma at
                     ' index 14, so Substring(9, 5) gives A1/B1, written back as =A1/B1.
                     If fs.Substring(0, 9).ToLower = "=iferror(" And fs.Last() = ")" Then
-                        start = FirstArgComma(fs, 9)
-                        If start >= 0 Then
-                            fs = fs.Substring(9, start - 9)
+                        comma = FirstArgComma(fs, 9)
+                        If comma >= 0 Then
+                            fs = fs.Substring(9, comma - 9)
                             If fs.Length > 0 Then
                                 ' A numeric inner part is written as a plain value rather than a
                                 ' formula. For example, =iferror(5,0) becomes 5.
@@ -533,33 +533,33 @@ Module Connect_2007
         Dim fx As String
         Dim rop As RangeOp
         Dim dec As Integer
-        Dim defV As Object
+        Dim cellValue As Object
 
         ' Type 1 accepts only numbers, with 2 as the default. Cancel returns the Boolean False.
-        Dim dt = xlApp.InputBox("要保留小数位数", "添加Round函数，四舍五入", 2, , , , , 1)
-        If dt Is Nothing Then Exit Sub
-        If TypeOf dt Is Boolean Then Exit Sub
+        Dim decV = xlApp.InputBox("要保留小数位数", "添加Round函数，四舍五入", 2, , , , , 1)
+        If decV Is Nothing Then Exit Sub
+        If TypeOf decV Is Boolean Then Exit Sub
         ' Negative counts are made positive, so -2 rounds to 2 decimals, not to hundreds.
-        dec = Math.Abs(Convert.ToInt32(dt))
+        dec = Math.Abs(Convert.ToInt32(decV))
 
 
         rop = New RangeOp(rng)
         rop.Read()
         For i = 1 To rop.rows
             For j = 1 To rop.cols
-                defV = rop.data(i, j)
+                cellValue = rop.data(i, j)
                 fx = rop.fml(i, j)
-                If Not defV Is Nothing Then
+                If Not cellValue Is Nothing Then
                     ' Only cells whose value is numeric are wrapped. Text, blanks and formulas
                     ' that return text are left alone.
-                    If IsNumeric(defV) And Not TypeOf defV Is String And defV.ToString.Trim <> "" Then
+                    If IsNumeric(cellValue) And Not TypeOf cellValue Is String And cellValue.ToString.Trim <> "" Then
                         If RangeOp.isFormula(fx) Then
                             rop.fml(i, j) = "=round(" & fx.Substring(1) & "," & dec & ")"
                         Else
                             ' Constants become a literal ROUND formula. Example: 3.14159 with 2
                             ' decimals becomes =round(3.14159,2), which shows 3.14 while the
                             ' formula keeps the original digits.
-                            rop.fml(i, j) = "=round(" & defV & "," & dec & ")"
+                            rop.fml(i, j) = "=round(" & cellValue & "," & dec & ")"
                         End If
                     End If
                 End If
@@ -589,7 +589,7 @@ Module Connect_2007
 
         Dim fx As String
         Dim rop As RangeOp
-        Dim start As Long
+        Dim comma As Long
         rop = New RangeOp(rng)
         rop.Read()
 
@@ -603,9 +603,9 @@ Module Connect_2007
                     ' first argument at index 13, so Substring(7, 6) gives A1*1.1, written back as
                     ' =A1*1.1; a formula whose round closes before its end is left alone.
                     If fs.Substring(0, 7).ToLower = "=round(" And fs.Last() = ")" Then
-                        start = FirstArgComma(fs, 7)
-                        If start >= 0 Then
-                            fs = fs.Substring(7, start - 7)
+                        comma = FirstArgComma(fs, 7)
+                        If comma >= 0 Then
+                            fs = fs.Substring(7, comma - 7)
                             If fs.Length > 0 Then
                                 ' A literal argument such as =round(3.14159,2) becomes the plain
                                 ' value 3.14159, which reverses the constant case of
@@ -678,8 +678,8 @@ Module Connect_2007
 
         ' This is reached only when no entry matched. It registers the automation add-in by its
         ' ProgID.
-        Dim ae As Excel.AddIn = xlApp.AddIns.Add("FormulaUDF.UDF")
-        ae.Installed = True
+        Dim udfAddIn As Excel.AddIn = xlApp.AddIns.Add("FormulaUDF.UDF")
+        udfAddIn.Installed = True
         g_IsFunComInstalled = True
         Return True
 er:
