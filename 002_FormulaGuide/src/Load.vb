@@ -13,9 +13,7 @@ Module Load
     End Function
 
     Function GetResXmlString() As String
-        Dim strResXml As String = ""
-        strResXml = My.Resources.customUI
-        Return strResXml
+        Return My.Resources.customUI
     End Function
 End Module
 End Namespace
