@@ -9,12 +9,10 @@ Public Class RibbonHelper
     ''' Each run of these characters becomes one underscore, e.g. "A&amp;&amp;B" gives "A_B".
     ''' </summary>
     Public Shared Function TransferToVaildString(ByVal v As String) As String
-        Dim str As String = "", re As Regex
+        Dim re As Regex
         re = New Regex("[&<>'""]+")
-        str = re.Replace(v, "_")
-        re = Nothing
 
-        Return str
+        Return re.Replace(v, "_")
     End Function
 End Class
 End Namespace
