@@ -134,17 +134,17 @@ Public Class Tip
     Private Shared Function GetHelpUrl_ByControlID(id As String) As String
         On Error Resume Next
         Dim m_Url As String = My.Settings.TipServiceUrl + "?id=" + id
-        Dim wdcp As System.Net.HttpWebRequest
-        wdcp = System.Net.WebRequest.Create(m_Url)
+        Dim request As System.Net.HttpWebRequest
+        request = System.Net.WebRequest.Create(m_Url)
 
-        wdcp.Timeout = 600
+        request.Timeout = 600
         Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
-        Dim hwr As System.Net.HttpWebResponse = wdcp.GetResponse
+        Dim hwr As System.Net.HttpWebResponse = request.GetResponse
         Dim sr As System.IO.Stream = hwr.GetResponseStream
         '用正确编码得到网页内容
-        Dim sw As New StreamReader(sr, encoding)
-        Dim Source As String = sw.ReadToEnd
-        sw.Close()
+        Dim reader As New StreamReader(sr, encoding)
+        Dim Source As String = reader.ReadToEnd
+        reader.Close()
         sr.Close()
 
         Return Source
@@ -158,17 +158,17 @@ Public Class Tip
         On Error Resume Next
         Dim m_Url As String = My.Settings.TipServiceUrl + "?formname=" + formName
         Dim m_result As String = ""
-        Dim wdcp As System.Net.HttpWebRequest
-        wdcp = System.Net.WebRequest.Create(m_Url)
+        Dim request As System.Net.HttpWebRequest
+        request = System.Net.WebRequest.Create(m_Url)
 
-        wdcp.Timeout = 2000
+        request.Timeout = 2000
         Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
-        Dim hwr As System.Net.HttpWebResponse = wdcp.GetResponse
+        Dim hwr As System.Net.HttpWebResponse = request.GetResponse
         Dim sr As System.IO.Stream = hwr.GetResponseStream
         '用正确编码得到网页内容
-        Dim sw As New StreamReader(sr, encoding)
-        m_result = sw.ReadToEnd
-        sw.Close()
+        Dim reader As New StreamReader(sr, encoding)
+        m_result = reader.ReadToEnd
+        reader.Close()
         sr.Close()
 
         Return m_result
