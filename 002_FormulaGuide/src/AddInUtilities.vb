@@ -13,8 +13,8 @@ Public Class AddInUtilities
     Public Sub ImportData() Implements IAddInUtilities.ImportData
         Dim activeWorksheet As Excel.Worksheet = Globals.ThisAddIn.Application.ActiveSheet
         If activeWorksheet IsNot Nothing Then
-            Dim range1 As Excel.Range = activeWorksheet.Range("A1")
-            range1.Value2 = "This is my data"
+            Dim cellA1 As Excel.Range = activeWorksheet.Range("A1")
+            cellA1.Value2 = "This is my data"
         End If
     End Sub
 
