@@ -9,11 +9,10 @@ Public Class RegistryHelper
     Public Shared Function GetValue(ByVal appName As String, ByVal key As String, ByVal defaultValue As String) As String
         Dim sValue As String = defaultValue
         Try
-            Dim lmRegistry As RegistryKey = Registry.CurrentUser
-            Dim k1 As RegistryKey = lmRegistry.OpenSubKey("SOFTWARE\\VelnoMex\\" & appName)
-            If k1 IsNot Nothing Then
-                sValue = CStr(k1.GetValue(key, defaultValue))
-                k1.Close()
+            Dim appKey As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\VelnoMex\" & appName)
+            If appKey IsNot Nothing Then
+                sValue = CStr(appKey.GetValue(key, defaultValue))
+                appKey.Close()
             End If
         Catch ex As Exception
         End Try
@@ -21,19 +20,18 @@ Public Class RegistryHelper
     End Function
 
     Public Shared Function SetValue(ByVal appName As String, ByVal key As String, ByVal v As String) As Boolean
-        Dim b As Boolean = False
+        Dim success As Boolean = False
         Try
-            Dim lmRegistry As RegistryKey = Registry.CurrentUser
             ' CreateSubKey makes any missing part of the path, so a first write succeeds.
-            Dim k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & appName)
-            If k1 IsNot Nothing Then
-                k1.SetValue(key, v)
-                k1.Close()
-                b = True
+            Dim appKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\VelnoMex\" & appName)
+            If appKey IsNot Nothing Then
+                appKey.SetValue(key, v)
+                appKey.Close()
+                success = True
             End If
         Catch ex As Exception
         End Try
-        Return b
+        Return success
     End Function
 
     ''' <summary>
@@ -41,50 +39,47 @@ Public Class RegistryHelper
     ''' giving False.
     ''' </summary>
     Public Shared Function DeleteKey(ByVal appName As String, ByVal key As String) As Boolean
-        Dim b As Boolean = False
+        Dim success As Boolean = False
         Try
-            Dim lmRegistry As RegistryKey = Registry.CurrentUser
-            Using k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & appName)
-                If k1 IsNot Nothing Then
-                    k1.DeleteSubKey(key)
-                    b = True
+            Using appKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\VelnoMex\" & appName)
+                If appKey IsNot Nothing Then
+                    appKey.DeleteSubKey(key)
+                    success = True
                 End If
             End Using
         Catch ex As Exception
         End Try
-        Return b
+        Return success
     End Function
 
 
     '应用+浮动窗体
 
-    Public Shared Function GetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal defaultValue As String) As String
+    Public Shared Function GetValue(ByVal appName As String, ByVal sectionName As String, ByVal key As String, ByVal defaultValue As String) As String
         Dim sValue As String = defaultValue
         Try
-            Dim lmRegistry As RegistryKey = Registry.CurrentUser
-            Dim k1 As RegistryKey = lmRegistry.OpenSubKey("SOFTWARE\\VelnoMex\\" & seg0 & "\\" & seg1)
-            If k1 IsNot Nothing Then
-                sValue = CStr(k1.GetValue(key, defaultValue))
-                k1.Close()
+            Dim appKey As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\VelnoMex\" & appName & "\" & sectionName)
+            If appKey IsNot Nothing Then
+                sValue = CStr(appKey.GetValue(key, defaultValue))
+                appKey.Close()
             End If
         Catch ex As Exception
         End Try
         Return sValue
     End Function
 
-    Public Shared Function SetValue(ByVal seg0 As String, ByVal seg1 As String, ByVal key As String, ByVal v As String) As Boolean
-        Dim b As Boolean = False
+    Public Shared Function SetValue(ByVal appName As String, ByVal sectionName As String, ByVal key As String, ByVal v As String) As Boolean
+        Dim success As Boolean = False
         Try
-            Dim lmRegistry As RegistryKey = Registry.CurrentUser
-            Dim k1 As RegistryKey = lmRegistry.CreateSubKey("SOFTWARE\\VelnoMex\\" & seg0 & "\\" & seg1)
-            If k1 IsNot Nothing Then
-                k1.SetValue(key, v)
-                k1.Close()
-                b = True
+            Dim appKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\VelnoMex\" & appName & "\" & sectionName)
+            If appKey IsNot Nothing Then
+                appKey.SetValue(key, v)
+                appKey.Close()
+                success = True
             End If
         Catch ex As Exception
         End Try
-        Return b
+        Return success
     End Function
 End Class
 End Namespace
