@@ -126,7 +126,7 @@ Module Backup_Sheet
         savedPath = IO.Path.Combine(AppPath, "Backup\VelnoMex_Backup." & GetFileNameExt(CurWb.Name))
         ' SaveCopyAs leaves the open workbook's name and path unchanged, which undo relies on to
         ' find it again.
-        CurWb.SaveCopyAs("" & savedPath)
+        CurWb.SaveCopyAs(savedPath)
 
         m_CurFileName = CurWb.Name
         m_CurFilePath = CurWb.Path
@@ -213,7 +213,7 @@ L0:
             m_displayAlert = .DisplayAlerts
 
             ' -4135 is xlCalculationManual, so cell writes do not trigger recalculation.
-            .Calculation = -4135
+            .Calculation = Excel.XlCalculation.xlCalculationManual
             .EnableEvents = False
             .DisplayAlerts = False
 
