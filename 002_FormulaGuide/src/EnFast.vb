@@ -33,15 +33,13 @@ Module EnFast
 
     End Sub
     Public Sub AppAlert_Fast()
-        Dim xlApp As Excel.Application = GLB.xlApp
-        With xlApp
+        With GLB.xlApp
             .DisplayAlerts = False
         End With
 
     End Sub
     Public Sub AppAlert_Reset()
-        Dim xlApp As Excel.Application = GLB.xlApp
-        With xlApp
+        With GLB.xlApp
             .DisplayAlerts = True
         End With
 
