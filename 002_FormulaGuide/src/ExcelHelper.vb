@@ -107,15 +107,15 @@ Public Class ExcelHelper
 
     '获取选区并过滤超过用的范围   trimToUsedRange
     Public Shared Function GetSelectionValid() As Range
-        Dim r1 As Range = xlApp.Selection
-        If r1 Is Nothing Then Return Nothing
+        Dim sel As Range = xlApp.Selection
+        If sel Is Nothing Then Return Nothing
 
-        Dim ws As Worksheet = r1.Worksheet
+        Dim ws As Worksheet = sel.Worksheet
         ' Intersect gives Nothing when the selection lies wholly outside the used area.
-        r1 = xlApp.Intersect(ws.UsedRange, r1)
-        If r1 Is Nothing Then Return Nothing
+        sel = xlApp.Intersect(ws.UsedRange, sel)
+        If sel Is Nothing Then Return Nothing
 
-        Return r1
+        Return sel
     End Function
 
     '获取去掉第一行的range
@@ -235,9 +235,9 @@ L1:
     '检查是否安装EXCEL
     Public Shared Function isExcelInstalled() As Boolean
         '返回null是没有
-        Dim xlApp As Type = Type.GetTypeFromProgID("Excel.Application")
+        Dim excelType As Type = Type.GetTypeFromProgID("Excel.Application")
         ' True only means the ProgID is registered.
-        Return Not (xlApp Is Nothing)
+        Return Not (excelType Is Nothing)
     End Function
    
     '通过注册表查看excel版本
@@ -294,9 +294,9 @@ L1:
     End Function
 
     '所给range是否是合并单元格的的第一个(xlApp中并不存在的方法，只是返回合并单元格第一个单元格的地址)
-    Public Shared Function isMergeCellsFirst(ByVal cell1 As Range) As Boolean
+    Public Shared Function isMergeCellsFirst(ByVal cell As Range) As Boolean
         On Error Resume Next
-        With cell1
+        With cell
             If .MergeCells Then
                 If .MergeArea.Cells(1, 1).Address = .Address Then
                     Return True
@@ -309,9 +309,9 @@ L1:
     End Function
 
     '所给range是否是合并单元格中非第一个的单元格
-    Public Shared Function isMergeCellsMid(ByVal cell1 As Range) As Boolean
+    Public Shared Function isMergeCellsMid(ByVal cell As Range) As Boolean
         On Error Resume Next
-        With cell1
+        With cell
             If .MergeCells Then
                 If .MergeArea.Cells(1, 1).Address = .Address Then
                     Return False
