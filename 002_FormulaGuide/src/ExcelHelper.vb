@@ -127,8 +127,7 @@ Public Class ExcelHelper
         If rng.Rows.Count = 1 Then Return Nothing
 
         ' Example: A1:C5 becomes A2:C5; a single-row range gives Nothing.
-        Dim r As Range = rng.Worksheet.Range(rng.Cells(2, 1), rng.Cells(rng.Rows.Count, rng.Columns.Count))
-        Return r
+        Return rng.Worksheet.Range(rng.Cells(2, 1), rng.Cells(rng.Rows.Count, rng.Columns.Count))
     End Function
 
     '获取去掉第一列的range
@@ -138,8 +137,7 @@ Public Class ExcelHelper
         If rng.Areas.Count > 1 Then rng = rng.Areas(1)
         If rng.Columns.Count = 1 Then Return Nothing
 
-        Dim r As Range = rng.Worksheet.Range(rng.Cells(1, 2), rng.Cells(rng.Rows.Count, rng.Columns.Count))
-        Return r
+        Return rng.Worksheet.Range(rng.Cells(1, 2), rng.Cells(rng.Rows.Count, rng.Columns.Count))
     End Function
 
     '将r中的列信息获取到并返回
@@ -149,7 +147,7 @@ Public Class ExcelHelper
         If r Is Nothing Then Return colStr
 
         ' Example: "$A$1:$C$5" becomes "A:C"; areas stay comma-separated, as "A:B,D".
-        colStr = r.Address.ToString.Replace("$", "")
+        colStr = r.Address.Replace("$", "")
         colStr = Regex.Replace(colStr, "[0-9]+", "")
         Return colStr
 
@@ -247,12 +245,11 @@ L1:
         Dim version As Double = 0
         Dim I As Integer
         Dim key As RegistryKey
-        Dim office As RegistryKey = Registry.LocalMachine
 
         ' Every listed version is checked and a later hit overwrites an earlier one, so the
         ' highest installed one in the list wins. Returns 0 when none is found.
         For I = 0 To UBound(versionLists)
-            key = office.OpenSubKey("SOFTWARE\\Microsoft\\Office\\" & versionLists(I) & "\\Excel\\InstallRoot\\")
+            key = Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\Office\\" & versionLists(I) & "\\Excel\\InstallRoot\\")
             Dim exeExcel As String
             If key IsNot Nothing Then
                 exeExcel = key.GetValue("Path").ToString()
@@ -356,7 +353,6 @@ L1:
 
         Dim rngTmpEnd As Object
         Dim rngTmpStart As Object = all.Cells(1, 1)
-        Dim rngReturn As Range
         Dim r As Range
 
         ' A one-cell range holding only blanks or spaces has nothing to keep.
@@ -384,8 +380,7 @@ L1:
             If Trim(rngTmpEnd.value) = String.Empty Then rngTmpEnd = rngTmpEnd.end(XlDirection.xlUp)
         End If
 
-        rngReturn = all.Worksheet.Range(rngTmpStart, rngTmpEnd)
-        Return rngReturn
+        Return all.Worksheet.Range(rngTmpStart, rngTmpEnd)
 
     End Function
 
