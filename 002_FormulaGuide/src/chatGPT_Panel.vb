@@ -12,7 +12,6 @@ Imports System.Net
 Imports Newtonsoft.Json
 Imports System.IO
 Imports System.Text
-Imports FormulaGuide.UC_WaitForIt2
 
 Namespace FormulaGuide
 Partial Public Class chatGPT_Panel
