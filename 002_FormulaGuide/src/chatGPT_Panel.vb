@@ -362,7 +362,6 @@ Partial Public Class chatGPT_Panel
             Return vbCrLf
         End If
         Dim columnCount As Integer = CurSelection.Columns.Count
-        Dim row As Integer = 1
         Dim col As Integer = 1
         For Each cell As Range In CurSelection
             If Not String.IsNullOrEmpty(cell.Value) Then
@@ -372,7 +371,6 @@ Partial Public Class chatGPT_Panel
             col += 1
             If col > columnCount Then
                 s = s & vbCrLf
-                row += 1
                 col = 1
             End If
         Next
