@@ -76,9 +76,8 @@ Public Class MyForm
         On Error Resume Next
         Select Case ctl.GetType.FullName
             Case GetType(System.Windows.Forms.TextBox).FullName
-                Dim textbox1 As System.Windows.Forms.TextBox = DirectCast(ctl, System.Windows.Forms.TextBox)
-                Dim textV As String = textbox1.Text
-                RegistryHelper.SetValue("FormulaGuide", Me.Name, textbox1.Name, textV)
+                Dim box As System.Windows.Forms.TextBox = DirectCast(ctl, System.Windows.Forms.TextBox)
+                RegistryHelper.SetValue("FormulaGuide", Me.Name, box.Name, box.Text)
 
         End Select
     End Sub
@@ -91,31 +90,31 @@ Public Class MyForm
         On Error Resume Next
         Select Case ctl.GetType.FullName
             Case GetType(System.Windows.Forms.TextBox).FullName
-                Dim textbox1 As System.Windows.Forms.TextBox = DirectCast(ctl, System.Windows.Forms.TextBox)
+                Dim box As System.Windows.Forms.TextBox = DirectCast(ctl, System.Windows.Forms.TextBox)
 
-                Dim textV As String = RegistryHelper.GetValue("FormulaGuide", Me.Name, textbox1.Name, "")
+                Dim textV As String = RegistryHelper.GetValue("FormulaGuide", Me.Name, box.Name, "")
                 If textV = "" Then
                     textV = defalutVale.ToString()
                 End If
 
-                textbox1.Text = textV
+                box.Text = textV
 
         End Select
     End Sub
 
-    Protected Sub SaveTextboxValue(ByVal textbox1 As System.Windows.Forms.TextBox)
+    Protected Sub SaveTextboxValue(ByVal box As System.Windows.Forms.TextBox)
         On Error Resume Next
-        RegistryHelper.SetValue("FormulaGuide", Me.Name, textbox1.Name, textbox1.Text)
+        RegistryHelper.SetValue("FormulaGuide", Me.Name, box.Name, box.Text)
     End Sub
 
-    Protected Sub LoadTextboxValue(ByVal textbox1 As System.Windows.Forms.TextBox, defalutVale As Object)
+    Protected Sub LoadTextboxValue(ByVal box As System.Windows.Forms.TextBox, defalutVale As Object)
         On Error Resume Next
-        Dim textV As String = RegistryHelper.GetValue("FormulaGuide", Me.Name, textbox1.Name, "")
+        Dim textV As String = RegistryHelper.GetValue("FormulaGuide", Me.Name, box.Name, "")
         If textV = "" Then
             textV = defalutVale.ToString()
         End If
 
-        textbox1.Text = textV
+        box.Text = textV
     End Sub
 
     Protected Sub SaveRichTextboxValue(ByVal ctl As System.Windows.Forms.RichTextBox)
