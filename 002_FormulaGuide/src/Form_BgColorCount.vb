@@ -35,18 +35,17 @@ Partial Public Class Form_BgColorCount
         f_rng = f_rng.Cells(1, 1)
 
         '开始处理
-        Dim ff As String = "" '工作表名
         ' Left empty when the data range is on the target's sheet and workbook, so the bare
         ' address is used.
         Dim ff_book As String = ""    '工作簿名
 
         '如果是同一个工作簿
-        If CType(n_rng.Worksheet, _Worksheet).Name = CType(f_rng.Worksheet, _Worksheet).Name _
-        And CType(n_rng.Worksheet, _Worksheet).Parent.name = CType(f_rng.Worksheet, _Worksheet).Parent.name Then
+        If n_rng.Worksheet.Name = f_rng.Worksheet.Name _
+        And n_rng.Worksheet.Parent.name = f_rng.Worksheet.Parent.name Then
             '不命名，采用当前工作薄简化方式
         Else
             '不在同一个工作薄
-            ff_book = "'[" & CType(n_rng.Worksheet, _Worksheet).Parent.name & "]" & CType(n_rng.Worksheet, _Worksheet).Name & "'!"
+            ff_book = "'[" & n_rng.Worksheet.Parent.name & "]" & n_rng.Worksheet.Name & "'!"
         End If
         '------------------------------------
 
