@@ -34,7 +34,6 @@ Public Class Form_BgColorSum
         rngResult = rngResult.Cells(1, 1)
 
         '写入公式
-        Dim sRngTable As String = ""
         Dim sRngValue As String = ""
 
         ' A sheet prefix is added only when the data range is in another sheet or workbook; both
