@@ -11,15 +11,15 @@ Public Class Form_FgColorCount
 
 
 
-        Dim rngAriFgColor As Excel.Range = Textbox_rng1.GetRange
-        Dim rngAriReceiveFormula As Excel.Range = Textbox_rng2.GetRange
+        Dim rngFgColor As Excel.Range = Textbox_rng1.GetRange
+        Dim rngData As Excel.Range = Textbox_rng2.GetRange
         Dim rngReceiveFormula As Excel.Range = Textbox_rng3.GetRange
 
-        If rngAriFgColor Is Nothing Then
+        If rngFgColor Is Nothing Then
             Comm.MSGTT("请先选择一个单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
-        If rngAriReceiveFormula Is Nothing Then
+        If rngData Is Nothing Then
             Comm.MSGTT("还未选择：数据范围", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
@@ -27,25 +27,25 @@ Public Class Form_FgColorCount
             Comm.MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
-        If rngAriFgColor.Cells(1, 1).Address(External:=True) = rngReceiveFormula.Cells(1, 1).Address(External:=True) Then
+        If rngFgColor.Cells(1, 1).Address(External:=True) = rngReceiveFormula.Cells(1, 1).Address(External:=True) Then
             Comm.MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导")
             Exit Sub
         End If
         ' Only the top-left cell of each pick is used, so multi-cell selections are accepted.
-        rngAriFgColor = rngAriFgColor.Cells(1, 1)
+        rngFgColor = rngFgColor.Cells(1, 1)
         rngReceiveFormula = rngReceiveFormula.Cells(1, 1)
 
 
         '拼接数据范围的工作簿
-        Dim SqmShtNames As String = ""
+        Dim dataSheetPrefix As String = ""
 
         '如果和录入公式者是同一个工作表的，就不用带工作表了。
-        If rngAriReceiveFormula.Worksheet.Name = rngReceiveFormula.Worksheet.Name _
-        And rngAriReceiveFormula.Worksheet.Parent.name = rngReceiveFormula.Worksheet.Parent.name Then
+        If rngData.Worksheet.Name = rngReceiveFormula.Worksheet.Name _
+        And rngData.Worksheet.Parent.name = rngReceiveFormula.Worksheet.Parent.name Then
         Else
             ' Reached when the sheet name or the workbook name differs. The quoted '[Book]Sheet'!
             ' prefix keeps names with spaces valid in the formula.
-            SqmShtNames = "'[" & rngAriReceiveFormula.Worksheet.Parent.name & "]" & rngAriReceiveFormula.Worksheet.Name & "'!"
+            dataSheetPrefix = "'[" & rngData.Worksheet.Parent.name & "]" & rngData.Worksheet.Name & "'!"
         End If
 
         '录入到单元格
@@ -53,8 +53,8 @@ Public Class Form_FgColorCount
         ' The colour cell loses its $ signs so it shifts when the formula is filled down, while
         ' the data range keeps its absolute address and stays fixed. The target cell is backed up
         ' just before this write.
-        rngReceiveFormula.Formula = "=FgColorCount(" & SheetPrefix(rngAriFgColor, rngReceiveFormula) & rngAriFgColor.Address.Replace("$", "") _
-                                                        & "," & SqmShtNames & rngAriReceiveFormula.Address & ")"
+        rngReceiveFormula.Formula = "=FgColorCount(" & SheetPrefix(rngFgColor, rngReceiveFormula) & rngFgColor.Address.Replace("$", "") _
+                                                        & "," & dataSheetPrefix & rngData.Address & ")"
         ' Closes the backup taken before the formula was written, under this label.
         Backup_Sheet.Backup_DoOK("按字体颜色求个数")
 
