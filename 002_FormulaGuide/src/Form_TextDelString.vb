@@ -285,7 +285,7 @@ Public Class Form_TextDelString
 
         Dim preStr As String = ""
         Dim pre_num As Integer = 1
-        Dim p_matchCase As Boolean = False
+        Dim p_fromLast As Boolean = False
         Dim tp As Integer = 0
 
         If Me.rd1.Checked Then
@@ -296,9 +296,9 @@ Public Class Form_TextDelString
             preStr = Me.TextBox2.Text
             pre_num = Me.TextBox_Num2.GetNum()
             If Me.ComboBox1.Text = "从右数" Then
-                p_matchCase = True
+                p_fromLast = True
             Else
-                p_matchCase = False
+                p_fromLast = False
             End If
             If preStr.Length = 0 Then Return
         End If
@@ -331,7 +331,7 @@ Public Class Form_TextDelString
         Else
             ' A negative result means the marker was not found, and the preview then shows the
             ' text unchanged.
-            Dim Pos As Integer = TextAdv.SearchMatch(retStr, preStr, pre_num, p_matchCase)
+            Dim Pos As Integer = TextAdv.SearchMatch(retStr, preStr, pre_num, p_fromLast)
             If Pos >= 0 Then
                 If posFromL Then
                     Dim tmp1 As String = retStr.Substring(0, Pos)
@@ -368,7 +368,7 @@ Public Class Form_TextDelString
         Dim posToLastChar As Boolean = Me.CheckBox1.Checked
         Dim numSuf As Integer = 1
         Dim sufStr As String = ""
-        Dim Sufmatchcase As Boolean = False
+        Dim SufFromLast As Boolean = False
         Dim tpSuf As Integer = 0
         If Me.rd5.Checked Then
             tpSuf = 0
@@ -378,9 +378,9 @@ Public Class Form_TextDelString
             sufStr = Me.TextBox6.Text
             numSuf = Me.TextBox_Num6.GetNum()
             If Me.ComboBox2.Text = "从右数" Then
-                Sufmatchcase = True
+                SufFromLast = True
             Else
-                Sufmatchcase = False
+                SufFromLast = False
             End If
             If sufStr.Length = 0 Then Return
         ElseIf Me.rdLastPos.Checked Then
@@ -389,7 +389,7 @@ Public Class Form_TextDelString
         '================================
         Dim pre_num As Integer = 1
         Dim preStr As String = ""
-        Dim matchCase As Boolean = False
+        Dim fromLast As Boolean = False
         Dim tp As Integer = 0
         If Me.rd1.Checked Then
             tp = 0
@@ -399,9 +399,9 @@ Public Class Form_TextDelString
             preStr = Me.TextBox2.Text
             pre_num = Me.TextBox_Num2.GetNum()
             If Me.ComboBox1.Text = "从右数" Then
-                matchCase = True
+                fromLast = True
             Else
-                matchCase = False
+                fromLast = False
             End If
             If preStr.Length = 0 Then Return
         End If
@@ -414,7 +414,7 @@ Public Class Form_TextDelString
         If tp = 0 Then
             startPos = pre_num - 1
         Else
-            startPos = TextAdv.SearchMatch(retStr, preStr, pre_num, matchCase)
+            startPos = TextAdv.SearchMatch(retStr, preStr, pre_num, fromLast)
             If startPos >= 0 Then
                 If (posToLastChar = False) Then '不包括这个文本
                     ' For example, "ab[cd]ef" with markers "[" and "]" gives 2..5 and so "abef"
@@ -427,7 +427,7 @@ Public Class Form_TextDelString
         If tpSuf = 0 Then
             endPos = numSuf - 1
         ElseIf tpSuf = 1 Then
-            endPos = TextAdv.SearchMatch(retStr, sufStr, numSuf, Sufmatchcase)
+            endPos = TextAdv.SearchMatch(retStr, sufStr, numSuf, SufFromLast)
             If (endPos >= 0) Then
                 If (posToLastChar = False) Then '不包括这个文本
                     endPos = endPos - 1
