@@ -214,7 +214,6 @@ Public Class Form_TextCutMid
             '如果是起始位置
             If bLeft = True Then
                 Dim sR1 As String = sRet.Substring(0, iPos1 - 1)
-                Dim sR2 As String = sRet.Substring(iPos1 - 1)
                 '调取前面的字符截取字符
                 If sR1.Length > intLen Then
                     sRet = sR1.Substring(sR1.Length - intLen, intLen)
@@ -222,7 +221,6 @@ Public Class Form_TextCutMid
                     sRet = sR1
                 End If
             Else
-                Dim sR1 As String = sRet.Substring(0, iPos1)
                 Dim sR2 As String = sRet.Substring(iPos1)
                 '调取后面的字符截取字符
                 If sR2.Length > intLen Then
@@ -238,7 +236,6 @@ Public Class Form_TextCutMid
             If idx1 >= 0 Then
                 If (bLeft = True) Then
                     Dim sR1 As String = sRet.Substring(0, idx1)
-                    Dim sR2 As String = sRet.Substring(idx1)
                     '调取前面的字符截取字符
                     If sR1.Length > intLen Then
                         sRet = sR1.Substring(sR1.Length - intLen, intLen)
@@ -249,7 +246,6 @@ Public Class Form_TextCutMid
                     ' Skip past the marker so it is excluded. For "ab-cdef", marker "-", length 3:
                     ' rightward gives "cde", leftward gives "ab".
                     idx1 = idx1 + strTxt1.Length
-                    Dim sR1 As String = sRet.Substring(0, idx1)
                     Dim sR2 As String = sRet.Substring(idx1)
                     '调取后面的字符截取字符
                     If sR2.Length > intLen Then
