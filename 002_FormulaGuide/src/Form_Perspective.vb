@@ -91,8 +91,7 @@ Public Class Form_Perspective
         Next
         sGs = sGs.Replace(",#!2=$#", "")
 
-        Dim index As Integer = ComboBox1.SelectedIndex
-        Select Case index
+        Select Case ComboBox1.SelectedIndex
             Case 0
                 sGs = "SUM(" & sGs & ")"
             Case 1
