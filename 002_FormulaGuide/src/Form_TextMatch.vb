@@ -9,17 +9,17 @@ Public Class Form_TextMatch
 
   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-    Dim r3 As Excel.Range = Textbox_rng1.GetRange '查找目标
-    Dim r2 As Excel.Range = Textbox_rng2.GetRange '查找区域
+    Dim rFind As Excel.Range = Textbox_rng1.GetRange '查找目标
+    Dim rArea As Excel.Range = Textbox_rng2.GetRange '查找区域
     Dim rC As Excel.Range = Textbox_rng3.GetRange '存放公式的单元格
 
-    If r3 Is Nothing Then MSGTT("请先选择一个查找目标", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
-    If r2 Is Nothing Then MSGTT("还未选择：查找区域", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+    If rFind Is Nothing Then MSGTT("请先选择一个查找目标", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+    If rArea Is Nothing Then MSGTT("还未选择：查找区域", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
     If rC Is Nothing Then MSGTT("请先选择一个存放公式的单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
-    If r3.Cells(1, 1).Address(External:=True) = rC.Cells(1, 1).Address(External:=True) Or r2.Cells(1, 1).Address(External:=True) = rC.Cells(1, 1).Address(External:=True) Then MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
+    If rFind.Cells(1, 1).Address(External:=True) = rC.Cells(1, 1).Address(External:=True) Or rArea.Cells(1, 1).Address(External:=True) = rC.Cells(1, 1).Address(External:=True) Then MSGTT("存放公式的单元格不能是原单元格", MsgBoxStyle.OkOnly, "公式向导") : Exit Sub
 
     ' Only the top-left cell of the target and output is used.
-    r3 = r3.Cells(1, 1)
+    rFind = rFind.Cells(1, 1)
     rC = rC.Cells(1, 1)
 
     ' Back up the output cell's value before the formula overwrites it, so the change can be
@@ -28,7 +28,7 @@ Public Class Form_TextMatch
 
     ' Only the target loses its $ signs, so it stays relative while the lookup range stays
     ' absolute: $B$2 and $A$3:$D$5 give =TextMatch(B2,$A$3:$D$5).
-    rC.Formula = "=TextMatch(" & SheetPrefix(r3, rC) & r3.Address.Replace("$", "") & "," & SheetPrefix(r2, rC) & r2.Address & ")"
+    rC.Formula = "=TextMatch(" & SheetPrefix(rFind, rC) & rFind.Address.Replace("$", "") & "," & SheetPrefix(rArea, rC) & rArea.Address & ")"
 
     Backup_Sheet.Backup_DoOK("求文本相似度最高的文本内容")
     rC.Select()
