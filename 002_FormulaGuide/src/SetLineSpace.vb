@@ -41,7 +41,7 @@ Public Class SetLineSpace
     Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal msg As Integer, ByVal wParam As IntPtr, ByRef lParam As PARAFORMAT2) As IntPtr
     End Function
 
-    Public Shared Sub G(ByVal rtb As RichTextBox, ByVal spacing As Integer)
+    Public Shared Sub Apply(ByVal rtb As RichTextBox, ByVal spacing As Integer)
         Dim selStart As Integer = rtb.SelectionStart, selLength As Integer = rtb.SelectionLength
         Try
             Dim fmt As New PARAFORMAT2

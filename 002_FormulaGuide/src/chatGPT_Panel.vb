@@ -40,8 +40,8 @@ Partial Public Class chatGPT_Panel
 
         cmbEngine.DropDownStyle = ComboBoxStyle.DropDownList
 
-        SetLineSpace.G(RichTextBox1, 320)
-        SetLineSpace.G(RichTextBox2, 320)
+        SetLineSpace.Apply(RichTextBox1, 320)
+        SetLineSpace.Apply(RichTextBox2, 320)
     End Sub
     Private Sub btnAsk_Click(sender As System.Object, e As System.EventArgs) Handles btnAsk.Click
         On Error Resume Next
