@@ -212,7 +212,7 @@ L0:
             m_eventsState = .EnableEvents
             m_displayAlert = .DisplayAlerts
 
-            ' -4135 is xlCalculationManual, so cell writes do not trigger recalculation.
+            ' Manual calculation, so cell writes do not trigger recalculation.
             .Calculation = Excel.XlCalculation.xlCalculationManual
             .EnableEvents = False
             .DisplayAlerts = False
